@@ -1,0 +1,45 @@
+Partial Class frmInput2a
+	Inherits System.Windows.Forms.Form
+	Public WithEvents txtSSIC_ULS As System.Windows.Forms.TextBox
+	Public WithEvents txtLPC_ULS As System.Windows.Forms.TextBox
+	Public WithEvents txtBRW1_ULS As System.Windows.Forms.TextBox
+	Public WithEvents txtBRW2_ULS As System.Windows.Forms.TextBox
+	Public WithEvents lblDF_ULS As System.Windows.Forms.Label
+    Public WithEvents lblSSIC_ULS As System.Windows.Forms.Label
+    Public WithEvents lblLPC_ULS As System.Windows.Forms.Label
+    Public WithEvents lblBRW1_ULS As System.Windows.Forms.Label
+    Public WithEvents lblBRW2_ULS As System.Windows.Forms.Label
+    Public WithEvents _lblUMUnit_17 As System.Windows.Forms.Label
+    Public WithEvents _lblUMUnit_14 As System.Windows.Forms.Label
+    Public WithEvents _lblUMUnit_13 As System.Windows.Forms.Label
+	Public WithEvents fraInstConULS As System.Windows.Forms.GroupBox
+	Public WithEvents txtDF As System.Windows.Forms.TextBox
+	Public WithEvents txtHSL As System.Windows.Forms.TextBox
+	Public WithEvents txtIBSP As System.Windows.Forms.TextBox
+	Public WithEvents txtBRW2 As System.Windows.Forms.TextBox
+	Public WithEvents txtBRW1 As System.Windows.Forms.TextBox
+	Public WithEvents txtTLW As System.Windows.Forms.TextBox
+	Public WithEvents txtLPAB As System.Windows.Forms.TextBox
+	Public WithEvents txtLPAT As System.Windows.Forms.TextBox
+	Public WithEvents txtVP As System.Windows.Forms.TextBox
+	Public WithEvents _lblUMUnit_8 As System.Windows.Forms.Label
+	Public WithEvents _lblUMUnit_7 As System.Windows.Forms.Label
+	Public WithEvents _lblUMUnit_6 As System.Windows.Forms.Label
+	Public WithEvents _lblUMUnit_5 As System.Windows.Forms.Label
+	Public WithEvents _lblUMUnit_4 As System.Windows.Forms.Label
+	Public WithEvents _lblUMUnit_3 As System.Windows.Forms.Label
+	Public WithEvents _lblUMUnit_2 As System.Windows.Forms.Label
+	Public WithEvents _lblUMUnit_1 As System.Windows.Forms.Label
+	Public WithEvents _lblUMUnit_0 As System.Windows.Forms.Label
+	Public WithEvents lblNote As System.Windows.Forms.Label
+	Public WithEvents lblDF As System.Windows.Forms.Label
+	Public WithEvents lblHSL As System.Windows.Forms.Label
+	Public WithEvents lblIBSP As System.Windows.Forms.Label
+	Public WithEvents lblBRW2 As System.Windows.Forms.Label
+	Public WithEvents lblBRW1 As System.Windows.Forms.Label
+	Public WithEvents lblTLW As System.Windows.Forms.Label
+	Public WithEvents lblLPAB_UMLS As System.Windows.Forms.Label
+	Public WithEvents lblLPAT As System.Windows.Forms.Label
+	Public WithEvents lblVP As System.Windows.Forms.Label
+	Public WithEvents fraInstConUMLS As System.Windows.Forms.GroupBox
+End Class
