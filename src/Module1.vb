@@ -633,4 +633,12 @@ Module Module1
                 SPFB = 0.05
         End Select
     End Sub
+    Public Sub CreateOuptutHeader()
+        Throw New NotImplementedException()
+    End Sub
+
+    Public Function DoPipeStir() As Boolean
+        Throw New NotImplementedException()
+    End Function
+
 End Module

@@ -650,6 +650,7 @@ Module Module2
         Dim XY As Double, XL2 As Double, XYM As Double, C1 As Double
         Dim A2 As Double, Smm6 As Double, FI As Double, DM As Double, E4 As Double, F7 As Double, FLWT As Double
         Dim HW As Double, HLL As Double, HLLD As Double, HLDM As Double, XLM As Double, RY As Double
+        Dim LWH As Double
         Dim SUMM(37) As Double
         Dim S1 As Double, S2 As Double, PM6 As Double
         Dim N As Integer, K As Integer
@@ -732,17 +733,17 @@ Module Module2
 
             ' highway live load according to the LRFD 7th edition
 
-            Call HWLL_LRFD_7thEd()
+            Call LiveLoad.HWLL_LRFD_7thEd()
 
         ElseIf PipeSpec = Specification.LRFD8thEd Then
 
             ' highway live load according to the LRFD 8th edition
 
-            Call HWLL_LRFD_8thEd()
+            Call LiveLoad.HWLL_LRFD_8thEd()
 
         Else
 
-            Call HWLL()
+            Call LiveLoad.HWLL()
 
         End If
         GoTo 210
@@ -765,11 +766,11 @@ CW23:   PL = Smm6 * PL / (AL1 * AL2)
         BLL = Math.PI
         GoTo 104
 
-200:    Call AOLL()
+200:    Call LiveLoad.AOLL()
 
-210:    PL = TLL / AL1
+210:    PL = LiveLoad.TLL / AL1
 
-        WL = PL * ImpactFactor / (AL1 * AL2)
+        WL = PL * LiveLoad.ImpactFactor / (AL1 * AL2)
 
         PM6 = Fill * 12.0#
 

@@ -487,4 +487,100 @@ Module Module8
 		x.Close()
 
 	End Sub
+	''' <summary>
+	''' Splits a ", "-joined line of DEFDATA into slots 1, 2, ... of a per-code array.
+	''' </summary>
+	Private Sub SplitDefLine(ByVal sLine As String, ByVal aDef() As String)
+		Dim parts() As String = Split(sLine & "", ",")
+		For i As Integer = 0 To Math.Min(UBound(parts), UBound(aDef) - 1)
+			aDef(i + 1) = Trim(parts(i))
+		Next
+	End Sub
+
+	''' <summary>
+	''' Moves DEFDATA into the per-code default arrays and the arrays the input forms edit, and
+	''' puts the material, process and soil defaults into the input forms.
+	''' </summary>
+	Public Sub LoadDefaults()
+		LoadDefArrays()
+		For i As Integer = 0 To 3
+			aDLMS(i) = aDLMS_def(i + 1) : aDLT(i) = aDLT_def(i + 1) : aLLMS(i) = aLLMS_def(i + 1) : aLLT(i) = aLLT_def(i + 1)
+			aIPT(i) = aIPT_def(i + 1) : aRT(i) = aRT_def(i + 1) : aFlexure(i) = aFlexure_def(i + 1) : aLCWF(i) = aLCWF_def(i + 1)
+			aDT(i) = aDT_def(i + 1) : aDLMSm(i) = aDLMSm_def(i + 1) : aDLTm(i) = aDLTm_def(i + 1) : aLLMSm(i) = aLLMSm_def(i + 1)
+			aLLTm(i) = aLLTm_def(i + 1) : aIPTm(i) = aIPTm_def(i + 1)
+		Next
+		LLT_def = DEFDATA(45)
+
+		With frmInput1a
+			.txtSRYS.Text = DEFDATA(0)
+			.txtRType.Text = DEFDATA(1)
+			.txtLayers.Text = DEFDATA(2)
+			.txtDCS.Text = DEFDATA(3)
+			.txtConDens.Text = DEFDATA(4)
+		End With
+		With frmInput2a
+			.txtRTPF.Text = DEFDATA(12)
+			.txtSPF.Text = DEFDATA(13)
+			.txtLA.Text = DEFDATA(16)
+		End With
+		With frmInput2b
+			.txtSoilD.Text = DEFDATA(14)
+			.txtFD.Text = DEFDATA(21)
+		End With
+	End Sub
+
+	Private Sub LoadDefArrays()
+		SplitDefLine(DEFDATA(5), aDLMS_def) : SplitDefLine(DEFDATA(6), aDLT_def)
+		SplitDefLine(DEFDATA(7), aLLMS_def) : SplitDefLine(DEFDATA(8), aLLT_def)
+		SplitDefLine(DEFDATA(9), aRT_def) : SplitDefLine(DEFDATA(10), aFlexure_def)
+		SplitDefLine(DEFDATA(11), aLCWF_def) : SplitDefLine(DEFDATA(31), aDT_def)
+		SplitDefLine(DEFDATA(39), aIPT_def) : SplitDefLine(DEFDATA(40), aDLMSm_def)
+		SplitDefLine(DEFDATA(41), aDLTm_def) : SplitDefLine(DEFDATA(42), aLLMSm_def)
+		SplitDefLine(DEFDATA(43), aLLTm_def) : SplitDefLine(DEFDATA(44), aIPTm_def)
+		SplitDefLine(DEFDATA(47), aEV_def)
+	End Sub
+
+	''' <summary>
+	''' Reads the default file of the current unit and fills the three default pages from it, the
+	''' reverse of SaveDefaults.
+	''' </summary>
+	Public Sub LoadDefFrms()
+		RetrieveDefaultData()
+		LoadDefArrays()
+		With frmDef1
+			.txtSRYS.Text = DEFDATA(0)
+			.txtRType.Text = DEFDATA(1)
+			.txtLayers.Text = DEFDATA(2)
+			.txtDCS.Text = DEFDATA(3)
+			.txtConDens.Text = DEFDATA(4)
+			.txtRTPF.Text = DEFDATA(12)
+			.txtSPF.Text = DEFDATA(13)
+			' Setting the index again reloads the per-code boxes from the arrays.
+			.cbDesign.SelectedIndex = -1
+			.cbDesign.SelectedIndex = Val(DEFDATA(46))
+		End With
+		With frmDef2
+			.txtSoilD.Text = DEFDATA(14)
+			.txtSSIF.Text = DEFDATA(15)
+			.txtLS.Text = DEFDATA(32)
+			.txtLA.Text = DEFDATA(16)
+			.txtBASWL.Text = DEFDATA(17)
+			.txtBAPW.Text = DEFDATA(33)
+			.txtBRWSWL.Text = DEFDATA(34)
+			.txtBRWPW.Text = DEFDATA(35)
+			.txtLPC.Text = DEFDATA(18)
+			.txtDoF.Text = DEFDATA(20)
+			.txtFD.Text = DEFDATA(21)
+		End With
+		With frmDef3
+			.txtInside.Text = DEFDATA(22)
+			.txtOutside.Text = DEFDATA(23)
+			.txtIRDA.Text = DEFDATA(24)
+			.txtIRDAWT.Text = DEFDATA(36)
+			.txtORDA.Text = DEFDATA(25)
+			.txtORDAWT.Text = DEFDATA(37)
+			.txtIRSA.Text = DEFDATA(26)
+			.txtORSA.Text = DEFDATA(27)
+		End With
+	End Sub
 End Module

@@ -879,4 +879,24 @@ Partial Public Class ThreeEdgeBearing
         sPadText = retString
     End Function
 
+    Public Function SavePIPFile(ByVal sFileName As String) As Boolean
+        Throw New NotImplementedException()
+    End Function
+
+    Public Sub ReadPIPFile(ByVal sFileName As String)
+        Throw New NotImplementedException()
+    End Sub
+
+    Public Sub FormClosing()
+        Throw New NotImplementedException()
+    End Sub
+
+    Private Sub PrintReinfDesCrit()
+        Throw New NotImplementedException()
+    End Sub
+
+    Private Sub PrintDLoadCap()
+        Throw New NotImplementedException()
+    End Sub
+
 End Class

@@ -261,4 +261,13 @@ EndOfCards:
     Function RadToDeg(ByVal Number As Double) As Double
         RadToDeg = Number * 57.2957795130824
     End Function
+    Public Function GetGreater(ByVal dA As Double, ByVal dB As Double) As Double
+        If dA > dB Then Return dA
+        Return dB
+    End Function
+
+    Public Function GetLesser(ByVal dA As Double, ByVal dB As Double) As Double
+        If dA < dB Then Return dA
+        Return dB
+    End Function
 End Module

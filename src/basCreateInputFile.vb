@@ -817,4 +817,12 @@ Module basCreateInputFile
     End Function
 
 
+    Public Function SavePIPFile(ByVal sFileName As String) As Boolean
+        Throw New NotImplementedException()
+    End Function
+
+    Public Sub ReadPIPFile(ByVal sFileName As String)
+        Throw New NotImplementedException()
+    End Sub
+
 End Module

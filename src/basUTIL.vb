@@ -4,6 +4,7 @@ Imports Microsoft.VisualBasic.Compatibility
 
 Module basUTIL
     Public gSKIPPROCESSING As Boolean
+    Public gDefLoadFactorChanged As Boolean
     Public gbGoBackToInputForm As Boolean   'true, false
     Public Const vbRoundUp As Short = 1
     Public Const vbRoundDown As Short = 0
@@ -273,4 +274,31 @@ Module basUTIL
         End Select
     End Sub
 
+    Public Function FileExists(ByVal strFile As String) As Boolean
+        Return System.IO.File.Exists(strFile)
+    End Function
+
+    ''' <summary>
+    ''' Creates the folder, with any missing parent folders, when it is not there yet.
+    ''' </summary>
+    Public Sub EnsureLocalPathExists(ByVal strPath As String)
+        If Not System.IO.Directory.Exists(strPath) Then System.IO.Directory.CreateDirectory(strPath)
+    End Sub
+
+    ''' <summary>
+    ''' Cuts a string returned by an API call at its first null character.
+    ''' </summary>
+    Public Function remchr0(ByVal strIn As String) As String
+        Dim i As Integer = InStr(strIn, Chr(0))
+        If i > 0 Then Return Left(strIn, i - 1)
+        Return strIn
+    End Function
+
+    ''' <summary>
+    ''' Rounds dValue to a multiple of dNearest: down when nDirection is 0, up otherwise.
+    ''' </summary>
+    Public Function RoundToNearest(ByVal dValue As Double, ByVal dNearest As Double, ByVal nDirection As Integer) As Double
+        If nDirection = 0 Then Return Math.Floor(dValue / dNearest) * dNearest
+        Return Math.Ceiling(dValue / dNearest) * dNearest
+    End Function
 End Module

@@ -164,4 +164,20 @@ Partial Friend Class frm3EB
 
 1:      Exit Sub
     End Sub
+    Private Function ProcessInput_PIPE_GEOMETRY() As Boolean
+        Throw New NotImplementedException()
+    End Function
+
+    Private Sub LoadFormVars()
+        Throw New NotImplementedException()
+    End Sub
+
+    Private Sub SetFormDefaults()
+        Throw New NotImplementedException()
+    End Sub
+
+    Private Sub UpdateStirrupsUsingGeom()
+        Throw New NotImplementedException()
+    End Sub
+
 End Class

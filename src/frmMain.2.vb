@@ -10,8 +10,6 @@ Partial Public Class frmMain
     'Code to save recently used files
 
     'Code added for direct RC design
-    Public Property DataDir As String
-    Public Property FileName As String
     'ends here
 
     Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -157,7 +155,7 @@ Partial Public Class frmMain
 
         Else
             DataDir = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Renledex Software\Renledex Pipe"
-            If Not File.Exists(sDestFile) Then
+            If Not IO.File.Exists(sDestFile) Then
                 FileCopy(sSrcFile, sDestFile)
             End If
 
@@ -168,7 +166,7 @@ Partial Public Class frmMain
         sDestFile = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Renledex Software\Renledex Pipe\PDCU.DEF"
         ' The .DEF files are generated rather than copied, and only when absent, so an existing
         ' file is left as it is.
-        If Not File.Exists(sDestFile) Then
+        If Not IO.File.Exists(sDestFile) Then
             WritePDCUDefFile(sDestFile)
 
         End If
@@ -176,7 +174,7 @@ Partial Public Class frmMain
         'Write PDCU_SI.DEF file
         sSrcFile = My.Application.Info.DirectoryPath & "\PDCU_SI.DEF"
         sDestFile = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Renledex Software\Renledex Pipe\PDCU_SI.DEF"
-        If Not File.Exists(sDestFile) Then
+        If Not IO.File.Exists(sDestFile) Then
             WritePDCUSIDefFile(sDestFile)
 
         End If
@@ -433,7 +431,7 @@ Partial Public Class frmMain
         If openDialog.ShowDialog() = DialogResult.OK Then
             With openDialog
                 If .FileName <> "" Then
-                    If InStr(1, InStr(Microsoft.VisualBasic.Right(.FileName, 3), "out", vbTextCompare), vbBinaryCompare) > 0 Then
+                    If InStr(Microsoft.VisualBasic.Right(.FileName, 3), "out", vbTextCompare) > 0 Then
                         'OK display the report
                         Dim printForm As New frmPrint
                         'set the selected filename to the file to print
@@ -441,11 +439,11 @@ Partial Public Class frmMain
                         Call printForm.DoPrint(False)
                         printForm.Close()
                         Exit Sub
-                    ElseIf InStr(1, InStr(Microsoft.VisualBasic.Right(.FileName, 3), "pip", vbTextCompare), vbBinaryCompare) > 0 Then
+                    ElseIf InStr(Microsoft.VisualBasic.Right(.FileName, 3), "pip", vbTextCompare) > 0 Then
                         OpenFile(.FileName)
                         Exit Sub
 
-                    ElseIf InStr(1, InStr(Microsoft.VisualBasic.Right(.FileName, 3), "esc", vbTextCompare), vbBinaryCompare) > 0 Then
+                    ElseIf InStr(Microsoft.VisualBasic.Right(.FileName, 3), "esc", vbTextCompare) > 0 Then
                         OpenFile(.FileName)
                         Exit Sub
                     Else

@@ -474,4 +474,12 @@ Friend Class frmPrint
 
     End Sub
 
+    Private Sub ShowPage()
+        Throw New NotImplementedException()
+    End Sub
+
+    Private Sub ShowPage_3EB()
+        Throw New NotImplementedException()
+    End Sub
+
 End Class

@@ -449,4 +449,8 @@ HelpMe:
     Private Sub cboStart_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboStart.Leave
         hasHighlight = False
     End Sub
+    Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Throw New NotImplementedException()
+    End Sub
+
 End Class

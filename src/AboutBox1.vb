@@ -1,0 +1,2 @@
+Friend Class AboutBox1
+End Class

@@ -1,0 +1,5 @@
+''' <summary>
+''' Shows the licence state that start stored in My.Settings.
+''' </summary>
+Friend Class frmLicensing
+End Class

@@ -1,0 +1,90 @@
+Imports System.Collections.Concurrent
+Imports System.Threading
+
+''' <summary>
+''' Runs test code on one long-lived STA thread, the way the program runs on its UI thread: the
+''' default form instances (My.Forms) belong to the thread that first asks for them.
+''' </summary>
+Public Module UiThread
+    Private ReadOnly Work As New BlockingCollection(Of Action)
+    Private ReadOnly Worker As Thread = StartWorker()
+    Private m_Started As Boolean
+
+    ''' <summary>The home that test.runsettings gives the test process, emptied before start.</summary>
+    Public ReadOnly Home As String = MakeHome()
+
+    Private Function MakeHome() As String
+        Dim h As String = Environment.GetEnvironmentVariable("HOME")
+        If Not h.EndsWith("pipecar-test-home") Then Throw New InvalidOperationException("Run the tests with test.runsettings.")
+        If Directory.Exists(h) Then Directory.Delete(h, True)
+        Directory.CreateDirectory(h)
+        Return h
+    End Function
+
+    Private Function StartWorker() As Thread
+        Dim t As New Thread(Sub()
+                                For Each job As Action In Work.GetConsumingEnumerable()
+                                    job()
+                                Next
+                            End Sub)
+        t.IsBackground = True
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        Return t
+    End Function
+
+    Public Sub Run(ByVal body As Action)
+        Dim failure As Exception = Nothing
+        Using done As New ManualResetEventSlim()
+            Work.Add(Sub()
+                         Try
+                             body()
+                         Catch ex As Exception
+                             failure = ex
+                         Finally
+                             done.Set()
+                         End Try
+                     End Sub)
+            done.Wait()
+        End Using
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
+    End Sub
+
+    ''' <summary>
+    ''' Runs body while answering every message box that opens with the given button, and returns
+    ''' the texts of the boxes answered.
+    ''' </summary>
+    Public Function Answering(ByVal button As DialogResult, ByVal body As Action) As List(Of String)
+        Dim texts As New List(Of String)
+        Using t As New Windows.Forms.Timer With {.Interval = 50}
+            AddHandler t.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                       If f.GetType().Name = "MessageBoxForm" Then
+                                           texts.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                                           f.DialogResult = button
+                                       End If
+                                   Next
+                               End Sub
+            t.Start()
+            body()
+        End Using
+        Return texts
+    End Function
+
+    ''' <summary>
+    ''' Starts the program once as My.MyApplication does: frmMain is shown, its Load runs and the
+    ''' licence check refuses. Returns the messages Load showed (only on the first call).
+    ''' </summary>
+    Public Function StartProgram() As List(Of String)
+        Dim shown As New List(Of String)
+        Run(Sub()
+                If m_Started Then Exit Sub
+                m_Started = True
+                ' Load closes the form when the licence is refused; Mono then fails to create the
+                ' handle of the disposed form, which ends Show.
+                shown = Answering(DialogResult.OK, Sub() Assert.Throws(Of ObjectDisposedException)(Sub() PipeCar_Redux.My.Forms.frmMain.Show()))
+                Application.DoEvents()
+            End Sub)
+        Return shown
+    End Function
+End Module
