@@ -87,4 +87,24 @@ Public Module UiThread
             End Sub)
         Return shown
     End Function
+
+    ''' <summary>The data folder that start sets up, written as the program writes it.</summary>
+    Public ReadOnly Property DataFolder As String
+        Get
+            Return PipeCar_Redux.My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Renledex Software\Renledex Pipe"
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Starts the program (once) and goes on behind the licence check: the refused start closed
+    ''' frmMain, so the default instance that the forms use next gets the data folder Load gave it.
+    ''' </summary>
+    Public Sub StartBehindCheck()
+        StartProgram()
+        Run(Sub()
+                With PipeCar_Redux.My.Forms.frmMain
+                    If String.IsNullOrEmpty(.DataDir) Then .DataDir = DataFolder
+                End With
+            End Sub)
+    End Sub
 End Module
