@@ -53,6 +53,8 @@ Partial Class frmInput2c
         '
         'cboCageType
         '
+        Me.cboCageType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboCageType.Items.AddRange(New Object() {"Double circular", "Single circular", "Single elliptical", "Double circular with mats", "Single circular and elliptical", "Double circular and elliptical"})
         Me.cboCageType.Location = New System.Drawing.Point(140, 12)
         Me.cboCageType.Name = "cboCageType"
         Me.cboCageType.Size = New System.Drawing.Size(260, 21)
@@ -66,6 +68,7 @@ Partial Class frmInput2c
         '
         'txtAngle
         '
+        Me.txtAngle.Text = "0"
         Me.txtAngle.Location = New System.Drawing.Point(220, 44)
         Me.txtAngle.Name = "txtAngle"
         Me.txtAngle.Size = New System.Drawing.Size(70, 20)

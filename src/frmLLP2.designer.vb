@@ -488,6 +488,7 @@ Partial Class frmLLP2
         Me.TRigid2.Location = New System.Drawing.Point(216, 61)
         Me.TRigid2.MaxLength = 0
         Me.TRigid2.Name = "TRigid2"
+        Me.TRigid2.Text = "0"
         Me.TRigid2.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.TRigid2.Size = New System.Drawing.Size(81, 20)
         Me.TRigid2.TabIndex = 14

@@ -225,6 +225,11 @@ Friend Class frmLLP2
         Else
             Distance = 0
         End If
+        ' The read-only boxes show the results in the units of their labels; LiveLoad.AOLL reads
+        ' the radius of stiffness and the distance back from them.
+        TRigid4.Text = Format(Ec * conv(unit, 13), "0")
+        TRigid7.Text = Format(Rs * conv(unit, 2), "0.000")
+        TRigid8.Text = Format(Distance, "0.000")
     End Sub
 
     Private Sub TRigid1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TRigid1.KeyPress
@@ -416,32 +421,60 @@ Friend Class frmLLP2
         hasHighlight = False
     End Sub
 
+    ''' <summary>
+    ''' The boxes may have been filled from a project before the form first shows, so the computed
+    ''' boxes are brought up to date.
+    ''' </summary>
     Private Sub frmLLP2_Load(ByVal sender As Object, ByVal e As EventArgs)
-        Throw New NotImplementedException()
+        RecalculateIfComplete()
     End Sub
 
+    ''' <summary>
+    ''' The reverse of Opt1: two loads have a spacing and a distance between them.
+    ''' </summary>
     Private Sub Opt2_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
-        Throw New NotImplementedException()
+        If sender.Checked Then
+            TRigid2.Enabled = True
+            TRigid8.Enabled = True
+            LRigid2.Enabled = True
+            LRigid8.Enabled = True
+            RecalculateIfComplete()
+        End If
     End Sub
 
+    ''' <summary>
+    ''' Recalculate reads every rigid-pavement entry, so it runs only once each holds a number.
+    ''' </summary>
+    Private Sub RecalculateIfComplete()
+        If {TRigid1, TRigid2, TRigid3, TRigid5, TRigid6, TRigid9}.All(Function(t) IsNumeric(t.Text)) Then Recalculate()
+    End Sub
+
+    ''' <summary>
+    ''' Leaving an entry that the radius of stiffness or the distance depends on recalculates them.
+    ''' </summary>
     Private Sub TRigid9_Leave(ByVal sender As Object, ByVal e As EventArgs)
-        Throw New NotImplementedException()
+        hasHighlight = False
+        RecalculateIfComplete()
     End Sub
 
     Private Sub TRigid6_Leave(ByVal sender As Object, ByVal e As EventArgs)
-        Throw New NotImplementedException()
+        hasHighlight = False
+        RecalculateIfComplete()
     End Sub
 
     Private Sub TRigid5_Leave(ByVal sender As Object, ByVal e As EventArgs)
-        Throw New NotImplementedException()
+        hasHighlight = False
+        RecalculateIfComplete()
     End Sub
 
     Private Sub TRigid3_Leave(ByVal sender As Object, ByVal e As EventArgs)
-        Throw New NotImplementedException()
+        hasHighlight = False
+        RecalculateIfComplete()
     End Sub
 
     Private Sub TRigid2_Leave(ByVal sender As Object, ByVal e As EventArgs)
-        Throw New NotImplementedException()
+        hasHighlight = False
+        RecalculateIfComplete()
     End Sub
 
 End Class

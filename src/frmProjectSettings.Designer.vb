@@ -36,6 +36,7 @@ Partial Class frmProjectSettings
         '
         'optDirectDesign
         '
+        Me.optDirectDesign.Checked = True
         Me.optDirectDesign.Location = New System.Drawing.Point(12, 22)
         Me.optDirectDesign.Name = "optDirectDesign"
         Me.optDirectDesign.Size = New System.Drawing.Size(270, 22)
@@ -57,6 +58,8 @@ Partial Class frmProjectSettings
         '
         'cmbAgency
         '
+        Me.cmbAgency.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbAgency.Items.AddRange(New Object() {"None", "PennDOT"})
         Me.cmbAgency.Location = New System.Drawing.Point(100, 103)
         Me.cmbAgency.Name = "cmbAgency"
         Me.cmbAgency.Size = New System.Drawing.Size(212, 21)
