@@ -633,12 +633,28 @@ Module Module1
                 SPFB = 0.05
         End Select
     End Sub
+    ''' <summary>
+    ''' Starts the report of the second pass on unit 8 (III is still 0 here): a page mark, "1" alone
+    ''' on its line, which the viewer and the printer replace with the page title, then the program,
+    ''' the job title from the card file, the units and the report chosen (IDBG 1 to 4).
+    ''' </summary>
     Public Sub CreateOuptutHeader()
-        Throw New NotImplementedException()
+        PrintLine(8, "1")
+        PrintLine(8, Space(5) & "RENLEDEX PIPE " & ver & "  " & verdate)
+        PrintLine(8, Space(5) & "JOB: " & Trim(Mid(gFirstInputLine, 1, 50)))
+        PrintLine(8, Space(5) & "UNITS: " & conver(unit, 14) & Space(5) & "REPORT: " & GetToken("SUMMARY,TOTAL LOADS,APPLIED PRESSURES,COMPUTER GEOMETRY", IDBG, ","))
+        PrintLine(8, Space(5) & RepString(71, "*"))
     End Sub
 
+    ''' <summary>
+    ''' True when Prnt left stirrup records in PIPESHR.dat (one line for each pipe section that
+    ''' needs stirrups, in each pass), which frmStirrup then reads.
+    ''' </summary>
     Public Function DoPipeStir() As Boolean
-        Throw New NotImplementedException()
+        Dim intFn As Short = FreeFile()
+        FileOpen(intFn, GetDataDir() & "\PIPESHR.dat", OpenMode.Input)
+        DoPipeStir = Not EOF(intFn)
+        FileClose(intFn)
     End Function
 
 End Module

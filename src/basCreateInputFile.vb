@@ -254,8 +254,8 @@ Module basCreateInputFile
             .txtEV.Text = EVMV
             .txtEVT.Text = EVT
             .txtFlexure.Text = POF
-            .txtDT.Text = POR
-            .txtRT.Text = POV
+            .txtDT.Text = POV
+            .txtRT.Text = POR
             .txtLCWF.Text = FCR
             .txtRTPF.Text = FRP
             .txtSPF.Text = FVP
@@ -518,8 +518,8 @@ Module basCreateInputFile
             EVTm = .txtEVTm.Text
 
             POF = .txtFlexure.Text
-            POR = .txtDT.Text
-            POV = .txtRT.Text
+            POR = .txtRT.Text
+            POV = .txtDT.Text
             FCR = .txtLCWF.Text
             FRP = .txtRTPF.Text
             FVP = .txtSPF.Text
@@ -817,12 +817,134 @@ Module basCreateInputFile
     End Function
 
 
+    ''' <summary>
+    ''' Writes the card file that READ1 (through initCVTMatrix) and Draw3D read: the job title in
+    ''' columns 1-50 of the first line, then cards 1 to 23, each with its number and name in columns
+    ''' 1-20 and up to 8 fields of 10 columns from column 21, in the units shown on screen, and a
+    ''' closing card 99. The analysis then reads this file through gInputFile. A value the screens
+    ''' cannot give (for example a blank fill height) is reported and the file is not written.
+    ''' </summary>
     Public Function SavePIPFile(ByVal sFileName As String) As Boolean
-        Throw New NotImplementedException()
+        Dim intFn As Short = FreeFile()
+        Dim iCard As Integer
+        Dim strLine As String
+        Try
+            SetSaveVars()
+            Dim cards()() As Object = {New Object() {RAD1, RAD2, gFILL}, New Object() {U, V, SPANstr, RISE},
+                New Object() {TH, SYST, DLBED, INSTTYPE}, New Object() {BETA, BETAS, HH},
+                New Object() {GAMMAS, GAMMAC, GAMMAF, VAF}, New Object() {DF, HP, HAF}, New Object() {FY, FCP},
+                New Object() {TBO, TBI, TBEO, TBEI}, New Object() {FLMV, FLN, FLLMV, FLLN, POF, POV, EVMV, EVT},
+                New Object() {RTYPE, NLAY, FN}, New Object() {WIREI, WIREO, WIREE, WIREIR, WIRECR, WIRESR},
+                New Object() {FCR, FRP, FVP, POR, FPF}, New Object() {LTYPE, LLMAG, rLen, RWID},
+                New Object() {TWIDTH, BWIDTH, BPRIME, APRIME_loc, LATPC, DLUBED}, New Object() {PTOP, PLAT1, PLAT2},
+                New Object() {IType, ELROT}, New Object() {DWI, DWO, DWE, DWII, DWIC, DWOS}, New Object() {},
+                New Object() {DC}, New Object() {FLMVm, FLNM, FLLMVm, FLLNm, FPFm, EVMVm, EVTm},
+                New Object() {SAL, DAL, TFL, TFW, DOT, LLDF, IPTF, LAN},
+                New Object() {NOL, MAG, DBC, PVTH, CSP, PVPR, SBGRD}, New Object() {PVMT, LDMG, LDWD, LDLN, SPREAD}}
+
+            FileOpen(intFn, sFileName, OpenMode.Output)
+            PrintLine(intFn, Left(JOB, 50))
+            For iCard = 1 To 23
+                ' The name ends the card number for Val, which would otherwise run on into the
+                ' fields across the blanks.
+                strLine = Left(iCard & " " & GetToken("GEOMETRY,OFFSETS,WALL/SYSTEM,ANGLES,UNIT WEIGHTS,FLUID,STRENGTHS,COVERS,FACTORS,REINFORCING,SPACINGS,STRENGTH FACTORS,LIVE LOAD,LOAD WIDTHS,PRESSURES,CAGE,WIRES,NONE,CODE,MODIFIERS,HIGHWAY,RIGID,FLEXIBLE", iCard, ","), 20).PadRight(20)
+                For Each fld As Object In cards(iCard - 1)
+                    strLine = strLine & sPadText(fld)
+                Next
+                PrintLine(intFn, strLine)
+            Next iCard
+            PrintLine(intFn, "99")
+            FileClose(intFn)
+            gInputFile = sFileName
+            Return True
+        Catch ex As Exception
+            FileClose(intFn)
+            MessageBox.Show(ex.Message, "Renledex Pipe - Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
+        End Try
     End Function
 
+    ''' <summary>
+    ''' Reads a card file written by SavePIPFile back into the stored values, as typed numbers, and
+    ''' onto the screens through LoadFormValues, which also runs the report from this file.
+    ''' </summary>
     Public Sub ReadPIPFile(ByVal sFileName As String)
-        Throw New NotImplementedException()
+        Dim intFn As Short
+        Dim strLine As String
+        Dim f(8) As String
+        Dim iCard, iField As Integer
+
+        gInputFile = sFileName
+        intFn = FreeFile()
+        FileOpen(intFn, sFileName, OpenMode.Input)
+        JOB = Trim(Mid(LineInput(intFn), 1, 50))
+        frmMain.jobInfo.Project = JOB
+        Do While Not EOF(intFn)
+            strLine = LineInput(intFn)
+            iCard = CInt(Val(strLine))
+            If iCard > 23 Then Exit Do
+            For iField = 1 To 8
+                f(iField) = CStr(Val(Mid(strLine, 21 + 10 * (iField - 1), 10)))
+            Next iField
+            Select Case iCard
+                Case 1
+                    RAD1 = f(1) : RAD2 = f(2) : Fill = Val(f(3))
+                Case 2
+                    U = f(1) : V = f(2) : SPANstr = f(3) : RISE = f(4)
+                Case 3
+                    TH = f(1) : SYST = Val(f(2)) : DLBED = f(3) : INSTTYPE = Val(f(4))
+                Case 4
+                    BETA = f(1) : BETAS = f(2) : HH = f(3)
+                Case 5
+                    GAMMAS = f(1) : GAMMAC = f(2) : GAMMAF = f(3) : VAF = Val(f(4))
+                Case 6
+                    DF = f(1) : HP = f(2) : HAF = Val(f(3))
+                Case 7
+                    FY = f(1) : FCP = f(2)
+                Case 8
+                    TBO = Val(f(1)) : TBI = Val(f(2)) : TBEO = f(3) : TBEI = f(4)
+                Case 9
+                    FLMV = f(1) : FLN = f(2) : FLLMV = f(3) : FLLN = f(4) : POF = f(5) : POV = f(6) : EVMV = f(7) : EVT = f(8)
+                Case 10
+                    RTYPE = Val(f(1)) : NLAY = Val(f(2)) : FN = Val(f(3))
+                Case 11
+                    WIREI = f(1) : WIREO = f(2) : WIREE = f(3) : WIREIR = f(4) : WIRECR = f(5) : WIRESR = f(6)
+                Case 12
+                    FCR = f(1) : FRP = f(2) : FVP = f(3) : POR = f(4) : FPF = f(5)
+                Case 13
+                    LTYPE = Val(f(1)) : LLMAG = f(2) : rLen = f(3) : RWID = f(4)
+                Case 14
+                    TWIDTH = f(1) : BWIDTH = f(2) : BPRIME = f(3) : APRIME_loc = f(4) : LATPC = f(5) : DLUBED = f(6)
+                Case 15
+                    PTOP = f(1) : PLAT1 = f(2) : PLAT2 = f(3)
+                Case 16
+                    IType = f(1) : ELROT = f(2)
+                Case 17
+                    DWI = Val(f(1)) : DWO = Val(f(2)) : DWE = f(3) : DWII = f(4) : DWIC = f(5) : DWOS = f(6)
+                Case 19
+                    DC = f(1)
+                Case 20
+                    FLMVm = f(1) : FLNM = f(2) : FLLMVm = f(3) : FLLNm = f(4) : FPFm = f(5) : EVMVm = f(6) : EVTm = f(7)
+                Case 21
+                    SAL = f(1) : DAL = f(2) : TFL = f(3) : TFW = f(4) : DOT = f(5) : LLDF = f(6) : IPTF = f(7) : LAN = f(8)
+                Case 22
+                    NOL = f(1) : MAG = f(2) : DBC = f(3) : PVTH = f(4) : CSP = f(5) : PVPR = f(6) : SBGRD = f(7)
+                Case 23
+                    PVMT = f(1) : LDMG = f(2) : LDWD = f(3) : LDLN = f(4) : SPREAD = f(5)
+            End Select
+        Loop
+        FileClose(intFn)
+
+        ' The codes SetSaveVars derived are turned back: a circular pipe is saved as its diameter
+        ' with no crown radius, SYST 1-4 is R, U, M, S and LTYPE 1, 2, 5, 6 is N, A, C, H.
+        If Val(RAD2) = 0 Then Shape = "C" Else Shape = "E"
+        DIAMETER = RAD1
+        gFILL = CStr(Fill)
+        LDSYS = Mid("RRUMS", SYST + 1, 1)
+        LLoad = Mid("NNA  CH", LTYPE + 1, 1)
+        FLAGG = INSTTYPE
+
+        LoadFormValues()
     End Sub
 
 End Module

@@ -116,8 +116,8 @@ Module basFTPrint
             PrintLine(III, Space(5) & RepString(71, "*"))
         End If
 
-        ' Beta and BetaS are in radians, so π/2 prints as 90. Beta feeds the load angle and
-        ' BetaS the bedding angle.
+        ' Beta and BetaS are in radians, so π/2 prints as 90. Beta (lower, at the invert) is the
+        ' bedding angle and BetaS (upper) the load angle, as Geometry uses them.
         OLSP = Beta * 180 / 3.141592653589793
         OUSP = BetaS * 180 / 3.141592653589793
 
@@ -211,8 +211,8 @@ Module basFTPrint
 
         If IP <> 1 Then GoTo 69
 
-        PrintLine(III, Space(15) & "BEDDING ANGLE, DEGREES" & Space(29) & PadText(OUSP, "F7.0", False))
-        PrintLine(III, Space(15) & "LOAD ANGLE, DEGREES" & Space(32) & PadText(OLSP, "F7.0", False))
+        PrintLine(III, Space(15) & "BEDDING ANGLE, DEGREES" & Space(29) & PadText(OLSP, "F7.0", False))
+        PrintLine(III, Space(15) & "LOAD ANGLE, DEGREES" & Space(32) & PadText(OUSP, "F7.0", False))
         PrintLine(III, Space(15) & "PIPE WEIGHT REACTION BED ANGLE, DEGREES." & Space(12) & PadText(BedAngle_DL, "F6.0", False))
         GoTo 69
 

@@ -335,9 +335,7 @@ Friend Class frmInput1a
             End If
         End If
 
-        ' The project name is cleared before saving. The title shows "*" after the file name when
-        ' there is one, and "[New Job]" otherwise.
-        frmMain.jobInfo.Project = ""
+        ' The title shows "*" after the file name when there is one, and "[New Job]" otherwise.
         If frmMain.FileName <> "" Then
             frmMain.Text = String.Format("Renledex Pipe - {0} *", frmMain.FileName)
         Else

@@ -204,9 +204,10 @@ Partial Friend Class frmInput2b
             txtPH.Enabled = True
             lblPH.Enabled = True
         Else
-            ' For non-circular pipe the depth is DEFDATA(21) × (crown − vertical offset) × 2. With
-            ' 0.5, 10 and 2 this gives 0.5 × 8 × 2 = 8. Non-numeric text counts as 0.
-            txtDoF.Text = CStr(Val(CStr(Val(DEFDATA(21)) * (Val(frmInput1a.txtCrown.Text) - Val(frmInput1a.txtVOffset.Text)))) * 2)
+            ' For non-circular pipe the depth is the default depth of fluid DEFDATA(20) × (crown −
+            ' vertical offset) × 2, the rise. With 0.5, 10 and 2 this gives 0.5 × 8 × 2 = 8.
+            ' Non-numeric text counts as 0.
+            txtDoF.Text = CStr(Val(CStr(Val(DEFDATA(20)) * (Val(frmInput1a.txtCrown.Text) - Val(frmInput1a.txtVOffset.Text)))) * 2)
             txtPH.Enabled = False
             lblPH.Enabled = False
         End If

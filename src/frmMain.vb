@@ -26,7 +26,10 @@ Partial Public Class frmMain
         
     End Sub
 
-    Public jobInfo As New JobInformation
+    ''' <summary>
+    ''' The one job that frmJobInformation fills; the card file title is its Project.
+    ''' </summary>
+    Public jobInfo As JobInformation = frmJobInformation.jobInfo
     
     ''' <summary>
     ''' Shared, so one value is seen by every frmMain and by any form that reads it.

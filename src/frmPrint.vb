@@ -474,8 +474,21 @@ Friend Class frmPrint
 
     End Sub
 
+    ''' <summary>
+    ''' Shows page mCurPage, held within the pages found (1 to UBound), in the main window's report
+    ''' view: its header and a blank line when it has one, then its lines.
+    ''' </summary>
     Private Sub ShowPage()
-        Throw New NotImplementedException()
+        Dim sb As New System.Text.StringBuilder
+        If mCurPage < 1 Then mCurPage = 1
+        If mCurPage > UBound(mPages) Then mCurPage = UBound(mPages)
+        With mPages(mCurPage)
+            If .Header <> "" Then sb.AppendLine(.Header).AppendLine()
+            For t As Integer = .First To .Last
+                sb.AppendLine(strBuffer(t))
+            Next
+        End With
+        frmMain.rtfView.Text = sb.ToString()
     End Sub
 
     Private Sub ShowPage_3EB()

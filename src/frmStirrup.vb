@@ -449,8 +449,11 @@ HelpMe:
     Private Sub cboStart_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboStart.Leave
         hasHighlight = False
     End Sub
+    ''' <summary>
+    ''' Continue hides the dialog, which ends ShowDialog; a close is refused in FormClosing.
+    ''' </summary>
     Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As EventArgs)
-        Throw New NotImplementedException()
+        Me.Hide()
     End Sub
 
 End Class

@@ -1,0 +1,216 @@
+Imports System.Reflection
+Imports PipeCar_Redux.My
+
+''' <summary>
+''' Direct design: the input forms' OK write tmp.pip, Fortran_Main runs it and the report lands in
+''' frmMain.rtfView. The forms are the program's default instances, filled here as a user fills them.
+''' </summary>
+Public Class DirectDesignTests
+    Private Shared ReadOnly TmpPip As String = UiThread.DataFolder & "\tmp.pip"
+
+    ''' <summary>The sections the stirrup dialog showed during the last Press.</summary>
+    Private Shared ReadOnly Stirrups As New List(Of String)
+
+    ''' <summary>
+    ''' Runs a form's own handler as its button does, answering any message with OK and leaving the
+    ''' stirrup dialog with Continue. Returns the messages shown.
+    ''' </summary>
+    Private Shared Function Press(ByVal form As Form, ByVal handler As String) As List(Of String)
+        Stirrups.Clear()
+        Using t As New Windows.Forms.Timer With {.Interval = 50}
+            AddHandler t.Tick, Sub()
+                                   For Each f As frmStirrup In Application.OpenForms.OfType(Of frmStirrup)().Where(Function(s) s.Visible).ToList()
+                                       Stirrups.Add(f.lblSectNo.Text & If(f.cmdNextPage.Visible, " of 2", ""))
+                                       f.cmdOK.PerformClick()
+                                   Next
+                               End Sub
+            t.Start()
+            Return UiThread.Answering(DialogResult.OK, Sub() form.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(form, {form, EventArgs.Empty}))
+        End Using
+    End Function
+
+    Private Shared Function Report() As String
+        Return Forms.frmMain.rtfView.Text
+    End Function
+
+    ''' <summary>The report line that holds label.</summary>
+    Private Shared Function LineOf(ByVal label As String) As String
+        Return Report().Split({vbCrLf, vbLf}, StringSplitOptions.None).First(Function(l) l.Contains(label)).Trim()
+    End Function
+
+    ''' <summary>A double circular cage (type 1, covers 1 in.), the same for every pipe here.</summary>
+    Private Shared Sub FillCage()
+        With Forms.frmInput2c
+            ' The six cage types in type order, where the form does not list them yet.
+            If .cboCageType.Items.Count = 0 Then .cboCageType.Items.AddRange({"1", "2", "3", "4", "5", "6"})
+            .cboCageType.SelectedIndex = 0
+            .txtAngle.Text = "90" : .txtCC1.Text = "1" : .txtCC2.Text = "1"
+            .txtRD1.Text = "0.25" : .txtRD2.Text = "0.25" : .txtMRS1.Text = "2" : .txtMRS2.Text = "2"
+        End With
+    End Sub
+
+    ''' <summary>A 48 in. circular pipe, 5 in. wall, SIDD type 1 installation under the given fill.</summary>
+    Private Shared Sub FillCircular(ByVal fill As String)
+        FillCage()
+        With Forms.frmInput1a
+            .optCircular.Checked = True
+            .cbInner.Text = "48"
+            .txtEThick.Text = "5"
+            .optSIDD.Checked = True
+        End With
+        Forms.frmInput2a.cmbInstType.SelectedIndex = 0
+        Forms.frmInput2a.txtHEF.Text = fill
+        Forms.frmInput2b.SetFormVals() ' as showing the live-load page does
+    End Sub
+
+    ''' <summary>The first standard elliptical size (14 x 23 in.) under the radial load system.</summary>
+    Private Shared Sub FillElliptical()
+        FillCage()
+        With Forms.frmInput1a
+            .OptEllip.Checked = True
+            .cbRise.SelectedIndex = -1
+            .cbRise.SelectedIndex = 0
+            .optRad.Checked = True
+        End With
+        With Forms.frmInput2a
+            .txtDF_RLS.Text = "10" : .txtSSIC_RLS.Text = "1.2" : .txtBA.Text = "90" : .txtLA.Text = "270" : .txtBAFPWR.Text = "90"
+        End With
+        Forms.frmInput2b.SetFormVals()
+    End Sub
+
+    <Fact>
+    Public Sub PipePropertiesOkWritesTheCardFileAndReportsTheJob()
+        UiThread.StartBehindCheck()
+        UiThread.Run(Sub()
+                         Forms.frmJobInformation.txtProject.Text = "Bridge 12"
+                         Press(Forms.frmJobInformation, "btnOk_Click")
+                         FillCircular("10")
+                         Forms.frmInput2a.txtDT.Text = "0.8"
+                         Assert.Empty(Press(Forms.frmInput1a, "cmdNextPage_Click"))
+                         Assert.Equal(TmpPip, gInputFile)
+                         Assert.StartsWith("Bridge 12" & vbCrLf & "1 GEOMETRY              48.000     0.000    10.000", File.ReadAllText(TmpPip).Replace(vbLf, vbCrLf).Replace(vbCr & vbCr, vbCr))
+                         Assert.Contains("JOB: Bridge 12", Report())
+                         Assert.Contains("48.0 INCH DIAMETER REINFORCED CONCRETE CIRCULAR PIPE", Report())
+                         Assert.EndsWith("SIDD LOAD SYSTEM", LineOf("LOAD SYSTEM"))
+                         Assert.EndsWith(" .80", LineOf("FACTOR-DIAGONAL TENSION"))
+                         Assert.EndsWith(" .90", LineOf("FACTOR-RADIAL TENSION"))
+                         Dim invert10 As String = LineOf("INVERT- INSIDE REINFORCING")
+
+                         Forms.frmInput2a.txtHEF.Text = "20"
+                         Press(Forms.frmInput1a, "cmdNextPage_Click")
+                         Assert.EndsWith("20.00", LineOf("HEIGHT OF FILL ABOVE CROWN"))
+                         Assert.NotEqual(invert10, LineOf("INVERT- INSIDE REINFORCING"))
+
+                         ' The paging buttons of the output viewer show one titled page at a time.
+                         Dim viewer As New frmPrint With {.FileToPrint = gOutputFile}
+                         viewer.DoPrint(False)
+                         Press(viewer, "cmdLast_Click")
+                         Assert.Matches("^        RENLEDEX PIPE - TMP.* - Page [2-9]\r?\n\r?\n", Report())
+                         Press(viewer, "cmdFirst_Click")
+                         Assert.Matches("^        RENLEDEX PIPE - TMP.* - Page 1\r?\n\r?\n     RENLEDEX PIPE Version", Report())
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LiveLoadsOkRunsAnEllipticalPipeUnderTheRadialSystem()
+        UiThread.StartBehindCheck()
+        UiThread.Run(Sub()
+                         FillElliptical()
+                         Assert.Empty(Press(Forms.frmInput2b, "cmdPrevious_Click"))
+                         Assert.Contains("23.0 INCH SPAN X  14.0 INCH RISE REINFORCED ELLIPTICAL CONCRETE PIPE", Report())
+                         Assert.EndsWith("RADIAL LOAD SYSTEM", LineOf("LOAD SYSTEM"))
+                         Assert.EndsWith(" 90", LineOf("BEDDING ANGLE, DEGREES"))
+                         Assert.EndsWith(" 270", LineOf("LOAD ANGLE, DEGREES"))
+                         Assert.EndsWith(" 14.00", LineOf("DEPTH OF FLUID"))
+                         Assert.Matches("INVERT- INSIDE REINFORCING +[0-9.]+ +2\.000 +\.[0-9]+", Report())
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BadGeometryIsRefusedWithTheFormsMessageAndNoRun()
+        UiThread.StartBehindCheck()
+        UiThread.Run(Sub()
+                         FillCircular("10")
+                         ' The list offers only diameters from 12 in.; the check reads the box it fills.
+                         Forms.frmInput1a.txtInner.Text = "10"
+                         File.Delete(TmpPip)
+                         Forms.frmMain.rtfView.Text = "previous report"
+                         Assert.Equal({"DIAMETER MUST BE GREATER THAN 12 IN."}, Press(Forms.frmInput1a, "cmdNextPage_Click"))
+
+                         FillElliptical()
+                         Forms.frmInput1a.txtSpring.Text = "20"
+                         Assert.Equal({"SPRINGLINE RADIUS MUST BE < CROWN RADIUS."}, Press(Forms.frmInput1a, "cmdNextPage_Click"))
+                         ' A blank fill cannot be written to the card file.
+                         FillCircular("")
+                         Assert.Equal({"Conversion from string """" to type 'Double' is not valid."}, Press(Forms.frmInput1a, "cmdNextPage_Click"))
+                         Assert.False(File.Exists(TmpPip))
+                         Assert.Equal("previous report", Report())
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheDefaultReportChoosesTheReportType()
+        UiThread.StartBehindCheck()
+        UiThread.Run(Sub()
+                         Dim saved As String = Settings.DefaultReport
+                         Try
+                             FillCircular("10")
+                             Press(Forms.frmInput1a, "cmdNextPage_Click")
+                             Dim kinds = {"Summary", "Total Loads", "Applied Pressures", "Computer Geometry"}
+                             Dim marks = {"CULVERT DESIGN SUMMARY", "TOTAL APPLIED SERVICE LOADS ON PIPE", "AT EACH JOINT, KIPS", "JOINT COORDINATES"}
+                             For i As Integer = 0 To 3
+                                 Settings.DefaultReport = kinds(i)
+                                 Forms.frmMain.DisplayReport()
+                                 Assert.Equal(i + 1, Forms.frmCalcOptions.SelectedOption)
+                                 Assert.Contains("REPORT: " & UCase(kinds(i)), Report())
+                                 For j As Integer = 1 To 3
+                                     Assert.Equal(j <= i, Report().Contains(marks(j)))
+                                 Next
+                             Next
+                         Finally
+                             Settings.DefaultReport = saved
+                         End Try
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheCardFileReadsBackIntoTheFormsAndTheRun()
+        UiThread.StartBehindCheck()
+        UiThread.Run(Sub()
+                         FillElliptical()
+                         Press(Forms.frmInput2b, "cmdPrevious_Click")
+                         Dim copy As String = UiThread.DataFolder & "\copy.pip"
+                         File.Copy(TmpPip, copy, True)
+                         FillCircular("30")
+                         Press(Forms.frmInput1a, "cmdNextPage_Click")
+
+                         Assert.Empty(UiThread.Answering(DialogResult.OK, Sub() ReadPIPFile(copy)))
+                         Assert.Equal(copy, gInputFile)
+                         With Forms.frmInput1a
+                             Assert.True(.OptEllip.Checked AndAlso .optRad.Checked)
+                             Assert.Equal({"5.6", "18.73", "5.9", "11.73", "2.75"}, {.txtSpring.Text, .txtCrown.Text, .txtHOffset.Text, .txtVOffset.Text, .txtEThick.Text})
+                         End With
+                         Assert.Equal({"10", "90", "270"}, {Forms.frmInput2a.txtDF_RLS.Text, Forms.frmInput2a.txtBA.Text, Forms.frmInput2a.txtLA.Text})
+                         Assert.EndsWith("RADIAL LOAD SYSTEM", LineOf("LOAD SYSTEM"))
+                         Assert.True(SavePIPFile(TmpPip))
+                         Assert.Equal(File.ReadAllText(copy), File.ReadAllText(TmpPip))
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheStirrupDialogOpensOnlyWhenTheRunLeavesStirrupSections()
+        UiThread.StartBehindCheck()
+        UiThread.Run(Sub()
+                         FillCircular("10")
+                         Press(Forms.frmInput1a, "cmdNextPage_Click")
+                         Assert.False(DoPipeStir())
+                         Assert.Empty(Stirrups)
+
+                         Forms.frmInput2a.txtHEF.Text = "60"
+                         Press(Forms.frmInput1a, "cmdNextPage_Click")
+                         Assert.True(DoPipeStir())
+                         Assert.Equal({"Section - 1 of 2"}, Stirrups)
+                         Assert.Contains("STIRRUP REINFORCING IS REQUIRED", Report())
+                     End Sub)
+    End Sub
+End Class
