@@ -55,6 +55,8 @@ Partial Class AboutBox1
         '
         'txtDescription
         '
+        Me.txtDescription.Multiline = True
+        Me.txtDescription.ReadOnly = True
         Me.txtDescription.Location = New System.Drawing.Point(12, 100)
         Me.txtDescription.Name = "txtDescription"
         Me.txtDescription.Size = New System.Drawing.Size(360, 80)

@@ -31,6 +31,10 @@ Partial Class ExceptionCatcher
         '
         'txtDetails
         '
+        Me.txtDetails.Multiline = True
+        Me.txtDetails.ReadOnly = True
+        Me.txtDetails.ScrollBars = System.Windows.Forms.ScrollBars.Both
+        Me.txtDetails.WordWrap = False
         Me.txtDetails.Location = New System.Drawing.Point(12, 52)
         Me.txtDetails.Name = "txtDetails"
         Me.txtDetails.Size = New System.Drawing.Size(460, 200)

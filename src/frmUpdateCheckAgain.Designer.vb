@@ -31,6 +31,8 @@ Partial Class frmUpdateCheckAgain
         '
         'cboCheckAgain
         '
+        Me.cboCheckAgain.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboCheckAgain.Items.AddRange(New Object() {"1 day", "1 week", "1 month"})
         Me.cboCheckAgain.Location = New System.Drawing.Point(12, 52)
         Me.cboCheckAgain.Name = "cboCheckAgain"
         Me.cboCheckAgain.Size = New System.Drawing.Size(200, 21)
