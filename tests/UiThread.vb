@@ -9,6 +9,7 @@ Public Module UiThread
     Private ReadOnly Work As New BlockingCollection(Of Action)
     Private ReadOnly Worker As Thread = StartWorker()
     Private m_Started As Boolean
+    Private m_StartShown As New List(Of String)
 
     ''' <summary>The home that test.runsettings gives the test process, emptied before start.</summary>
     Public ReadOnly Home As String = MakeHome()
@@ -73,19 +74,18 @@ Public Module UiThread
 
     ''' <summary>
     ''' Starts the program once as My.MyApplication does: frmMain is shown, its Load runs and the
-    ''' licence check refuses. Returns the messages Load showed (only on the first call).
+    ''' licence check refuses. Returns the messages Load showed at that start.
     ''' </summary>
     Public Function StartProgram() As List(Of String)
-        Dim shown As New List(Of String)
         Run(Sub()
                 If m_Started Then Exit Sub
                 m_Started = True
                 ' Load closes the form when the licence is refused; Mono then fails to create the
                 ' handle of the disposed form, which ends Show.
-                shown = Answering(DialogResult.OK, Sub() Assert.Throws(Of ObjectDisposedException)(Sub() PipeCar_Redux.My.Forms.frmMain.Show()))
+                m_StartShown = Answering(DialogResult.OK, Sub() Assert.Throws(Of ObjectDisposedException)(Sub() PipeCar_Redux.My.Forms.frmMain.Show()))
                 Application.DoEvents()
             End Sub)
-        Return shown
+        Return m_StartShown
     End Function
 
     ''' <summary>The data folder that start sets up, written as the program writes it.</summary>
