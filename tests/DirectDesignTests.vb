@@ -177,6 +177,7 @@ Public Class DirectDesignTests
     Public Sub TheCardFileReadsBackIntoTheFormsAndTheRun()
         UiThread.StartBehindCheck()
         UiThread.Run(Sub()
+                         frmJobInformation.jobInfo.Project = "Culvert 7"
                          FillElliptical()
                          Press(Forms.frmInput2b, "cmdPrevious_Click")
                          Dim copy As String = UiThread.DataFolder & "\copy.pip"
@@ -184,8 +185,10 @@ Public Class DirectDesignTests
                          FillCircular("30")
                          Press(Forms.frmInput1a, "cmdNextPage_Click")
 
+                         frmJobInformation.jobInfo.Project = ""
                          Assert.Empty(UiThread.Answering(DialogResult.OK, Sub() ReadPIPFile(copy)))
                          Assert.Equal(copy, gInputFile)
+                         Assert.Equal("Culvert 7", frmJobInformation.jobInfo.Project)
                          With Forms.frmInput1a
                              Assert.True(.OptEllip.Checked AndAlso .optRad.Checked)
                              Assert.Equal({"5.6", "18.73", "5.9", "11.73", "2.75"}, {.txtSpring.Text, .txtCrown.Text, .txtHOffset.Text, .txtVOffset.Text, .txtEThick.Text})
