@@ -88,7 +88,7 @@ Module basMain
             End If
 
             'check for no Summary page
-            If Left(astrFile(i), 1) = "1" And Trim(astrFile(i)) = 1 Then
+            If Left(astrFile(i), 1) = "1" And Trim(astrFile(i)) = "1" Then
                 'user needs a new page?
                 If i > 0 Then
                     nPageNum = nPageNum + 1

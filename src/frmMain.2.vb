@@ -435,7 +435,7 @@ Partial Public Class frmMain
                         'OK display the report
                         Dim printForm As New frmPrint
                         'set the selected filename to the file to print
-                        frmPrint.FileToPrint = .FileName
+                        printForm.FileToPrint = .FileName
                         Call printForm.DoPrint(False)
                         printForm.Close()
                         Exit Sub

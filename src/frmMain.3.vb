@@ -44,7 +44,7 @@ Partial Public Class frmMain
                     End If
                 Loop
                 m_iTotalPagesToPrint += 1
-                iTestCount = 0
+                iTestCount = 5
             Loop While line IsNot Nothing
             reader.Dispose()
             ' Counting used up the reader, so it is reopened on the same temp file to print from
@@ -118,6 +118,8 @@ Partial Public Class frmMain
         e.Graphics.TranslateTransform(200, 200)
         e.Graphics.RotateTransform(60)
         e.Graphics.DrawString("DEMO VERSION", New Drawing.Font("Arial", 75, Drawing.FontStyle.Bold), New SolidBrush(Color.FromArgb(64, Drawing.Color.Black)), 0, 0)
+        ' Mono hands every printed page the same Graphics, so the turn would carry on to the next page.
+        e.Graphics.ResetTransform()
 
         If Not line Is Nothing Then
             e.HasMorePages = True   'Prompt the user to print additional pages, if any

@@ -58,9 +58,12 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
             Using doc As New PrintDocument(), f As New Font(FontName, FontSize)
                 AddHandler doc.PrintPage,
                     Sub(sender As Object, e As PrintPageEventArgs)
-                        Dim y As Single = e.MarginBounds.Top
+                        ' In points (0.72 a hundredth of an inch): libgdiplus puts printed text at
+                        ' one point per display unit.
+                        e.Graphics.PageUnit = GraphicsUnit.Point
+                        Dim y As Single = e.MarginBounds.Top * 0.72F
                         For Each line As String In m_Pages(page)
-                            e.Graphics.DrawString(line, f, Brushes.Black, e.MarginBounds.Left, y)
+                            e.Graphics.DrawString(line, f, Brushes.Black, e.MarginBounds.Left * 0.72F, y)
                             y += f.GetHeight(e.Graphics)
                         Next
                         page += 1
