@@ -15,7 +15,7 @@ Public Class DirectDesignTests
     ''' Runs a form's own handler as its button does, answering any message with OK and leaving the
     ''' stirrup dialog with Continue. Returns the messages shown.
     ''' </summary>
-    Private Shared Function Press(ByVal form As Form, ByVal handler As String) As List(Of String)
+    Friend Shared Function Press(ByVal form As Form, ByVal handler As String) As List(Of String)
         Stirrups.Clear()
         Using t As New Windows.Forms.Timer With {.Interval = 50}
             AddHandler t.Tick, Sub()
@@ -50,7 +50,7 @@ Public Class DirectDesignTests
     End Sub
 
     ''' <summary>A 48 in. circular pipe, 5 in. wall, SIDD type 1 installation under the given fill.</summary>
-    Private Shared Sub FillCircular(ByVal fill As String)
+    Friend Shared Sub FillCircular(ByVal fill As String)
         FillCage()
         With Forms.frmInput1a
             .optCircular.Checked = True

@@ -79,24 +79,16 @@ Public Class FileAndPrintTests
     Public Sub CloseProjectLeavesAnEmptyWindowWithTheProjectCommandsOff()
         UiThread.StartBehindCheck()
         UiThread.Run(Sub()
+                         Choose("OpenToolStripMenuItem_Click", Project("10", "closed.pip"))
+                         Forms.frmJobInformation.jobInfo.Designer = "JD"
                          With Forms.frmMain
-                             .rtfView.Text = "report"
-                             .Text = "Renledex Pipe - job.pip"
-                             .es3DRendering.Entities.Add(New devDept.Eyeshot.Entities.Line(New devDept.Geometry.Point3D(0, 0, 0), New devDept.Geometry.Point3D(1, 1, 1)))
-                             Forms.frmJobInformation.jobInfo.Designer = "JD"
-                             For Each item As ToolStripItem In {.CloseProjectToolStripMenuItem, .PrintMenuItem, .PipePropertiesToolStripMenuItem, .tbPrintProject, .tbReinforcement}
-                                 item.Enabled = True
-                             Next
-                             .m_bDirectDesignOpen = True
+                             Dim commands As ToolStripItem() = {.CloseProjectToolStripMenuItem, .PrintMenuItem, .PrintPreviewMenuItem, .PipePropertiesToolStripMenuItem, .tbPrintProject, .tbReinforcement}
+                             Assert.All(commands, Sub(c) Assert.True(c.Enabled, c.Name))
+                             Assert.NotEmpty(.es3DRendering.Entities)
                              Click(Forms.frmMain, "CloseProjectToolStripMenuItem_Click")
-                             Assert.Equal("", .rtfView.Text)
-                             Assert.Equal("Renledex Pipe", .Text)
+                             Assert.Equal({"", "Renledex Pipe", ""}, {.rtfView.Text, .Text, Forms.frmJobInformation.jobInfo.Designer})
                              Assert.Empty(.es3DRendering.Entities)
-                             Assert.Equal("", Forms.frmJobInformation.jobInfo.Designer)
-                             Assert.False(.m_bDirectDesignOpen)
-                             For Each item As ToolStripItem In {.CloseProjectToolStripMenuItem, .PrintMenuItem, .PipePropertiesToolStripMenuItem, .tbPrintProject, .tbReinforcement}
-                                 Assert.False(item.Enabled, item.Name)
-                             Next
+                             Assert.All(commands, Sub(c) Assert.False(c.Enabled, c.Name))
                          End With
                      End Sub)
     End Sub
@@ -159,6 +151,84 @@ Public Class FileAndPrintTests
         UiThread.Run(Sub()
                          Dim shown = UiThread.Answering(DialogResult.OK, Sub() Dialogs(Sub() Click(Forms.frmMain, "OpenToolStripMenuItem_Click"), notes))
                          Assert.Equal({"Invalid Renledex Pipe File"}, shown)
+                     End Sub)
+    End Sub
+
+    ''' <summary>A circular pipe under the given fill run from Pipe Properties, its card file copied to name.</summary>
+    Private Shared Function Project(ByVal fill As String, ByVal name As String) As String
+        DirectDesignTests.FillCircular(fill)
+        DirectDesignTests.Press(Forms.frmInput1a, "cmdNextPage_Click")
+        Dim pip = UiThread.DataFolder & "\" & name
+        File.Copy(gInputFile, pip, True)
+        Return pip
+    End Function
+
+    ''' <summary>Answers the file dialog of a menu handler of the main window with fileName.</summary>
+    Private Shared Sub Choose(ByVal handler As String, ByVal fileName As String)
+        Assert.Empty(UiThread.Answering(DialogResult.OK, Sub() Dialogs(Sub() Click(Forms.frmMain, handler), fileName)))
+    End Sub
+
+    <Fact>
+    Public Sub SaveAsWritesTheProjectAndOpenBringsBackItsReport()
+        UiThread.StartBehindCheck()
+        UiThread.Run(Sub()
+                         Dim first = Project("10", "first.pip")
+                         Dim saved = UiThread.DataFolder & "\saved.pip"
+                         With Forms.frmMain
+                             Choose("OpenToolStripMenuItem_Click", first)
+                             Assert.Contains("HEIGHT OF FILL ABOVE CROWN", .rtfView.Text)
+                             Dim fill10 = .rtfView.Text
+                             Forms.frmInput2a.txtHEF.Text = "20"
+                             Choose("SaveAsToolStripMenuItem_Click", saved)
+                             Assert.Equal({saved, "Renledex Pipe - " & saved}, { .FileName, .Text})
+                             Assert.False(File.Exists(UiThread.DataFolder & "\tmp.pip"))
+                             Dim fill20 = .rtfView.Text
+                             Assert.NotEqual(fill10, fill20)
+                             Click(Forms.frmMain, "CloseProjectToolStripMenuItem_Click")
+                             Forms.frmInput2a.txtHEF.Text = "30"
+                             Choose("OpenToolStripMenuItem_Click", saved)
+                             Assert.Equal(fill20, .rtfView.Text)
+                             Assert.True(.CloseProjectToolStripMenuItem.Enabled)
+                             ' Save and the toolbar's Save write the named file again, without asking.
+                             For Each save In {("SaveToolStripMenuItem_Click", "40"), ("tbSaveProject_Click", "50")}
+                                 Forms.frmInput2a.txtHEF.Text = save.Item2
+                                 Click(Forms.frmMain, save.Item1)
+                                 Assert.EndsWith(save.Item2 & ".000", File.ReadAllLines(saved)(1))
+                             Next
+                         End With
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OpenOfAnOutputFileShowsItInTheReportView()
+        UiThread.StartBehindCheck()
+        Dim outFile = UiThread.DataFolder & "\shown.out"
+        File.WriteAllLines(outFile, {"1", "     RENLEDEX PIPE", "     JOB: Shown"})
+        UiThread.Run(Sub()
+                         Choose("OpenToolStripMenuItem_Click", outFile)
+                         Assert.Equal(File.ReadAllLines(outFile), Forms.frmMain.rtfView.Text.Split({vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries))
+                     End Sub)
+    End Sub
+
+    ''' <summary>The list is kept in the settings store when the window closes and read at the next start.</summary>
+    <Fact>
+    Public Sub RecentFilesMenuReopensAFile()
+        UiThread.StartBehindCheck()
+        UiThread.Run(Sub()
+                         Dim pip = Project("10", "recent.pip")
+                         Choose("OpenToolStripMenuItem_Click", pip)
+                         Dim report = Forms.frmMain.rtfView.Text
+                         Click(Forms.frmMain, "CloseProjectToolStripMenuItem_Click")
+                         Forms.frmMain.mnuRecentFiles.DropDownItems.OfType(Of ToolStripMenuItem)().First(Function(i) pip.Equals(i.Tag)).PerformClick()
+                         Assert.Equal({pip, report}, {Forms.frmMain.FileName, Forms.frmMain.rtfView.Text})
+
+                         GetType(frmMain).GetMethod("frmMain_FormClosing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Forms.frmMain, {Nothing, New FormClosingEventArgs(CloseReason.UserClosing, False)})
+                         Using nextStart As New frmMain
+                             For Each member In {"GetMRUFileList", "UpdateMRU"}
+                                 GetType(frmMain).GetMethod(member, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(nextStart, Nothing)
+                             Next
+                             Assert.Equal(pip, nextStart.mnuRecentFiles.DropDownItems(0).Tag)
+                         End Using
                      End Sub)
     End Sub
 End Class
