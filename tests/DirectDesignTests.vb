@@ -64,7 +64,7 @@ Public Class DirectDesignTests
     End Sub
 
     ''' <summary>The first standard elliptical size (14 x 23 in.) under the radial load system.</summary>
-    Private Shared Sub FillElliptical()
+    Friend Shared Sub FillElliptical()
         FillCage()
         With Forms.frmInput1a
             .OptEllip.Checked = True
@@ -145,6 +145,8 @@ Public Class DirectDesignTests
                          Assert.Equal({"Conversion from string """" to type 'Double' is not valid."}, Press(Forms.frmInput1a, "cmdNextPage_Click"))
                          Assert.False(File.Exists(TmpPip))
                          Assert.Equal("previous report", Report())
+                         ' No project is left open for the tests that follow.
+                         Forms.frmMain.rtfView.Text = ""
                      End Sub)
     End Sub
 
