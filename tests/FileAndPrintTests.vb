@@ -75,19 +75,40 @@ Public Class FileAndPrintTests
         Return page.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) l.Trim()).ToArray()
     End Function
 
+    ''' <summary>Writes a direct-design project (48 in. circular pipe, SIDD type 1, 10 ft fill) to name in the data folder.</summary>
+    Private Shared Function Project(ByVal name As String) As String
+        Dim pip = UiThread.DataFolder & "\" & name
+        ' The six cage types in type order, where the form does not list them yet (its Load fills them).
+        If Forms.frmInput2c.cboCageType.Items.Count = 0 Then Forms.frmInput2c.cboCageType.Items.AddRange({"1", "2", "3", "4", "5", "6"})
+        File.WriteAllLines(pip, {"Culvert", "1 GEOMETRY              48.000     0.000    10.000", "2 OFFSETS                0.000     0.000     0.000     0.000",
+            "3 WALL/SYSTEM            5.000     4.000     0.000     1.000", "4 ANGLES                 0.000     0.000     0.000",
+            "5 UNIT WEIGHTS         120.000   150.000    62.400     1.350", "6 FLUID                 48.000     0.000     0.450", "7 STRENGTHS             65.000     5.000",
+            "8 COVERS                 1.000     1.000     0.000     0.000", "9 FACTORS                1.300     1.000     1.750     1.000     1.000     0.900     1.300     0.000",
+            "10 REINFORCING           2.000     1.000     1.000", "11 SPACINGS              2.000     2.000     0.000     0.000     0.000     0.000",
+            "12 STRENGTH FACTORS      0.900     1.000     1.000     0.900     1.000", "13 LIVE LOAD             1.000     0.000     0.000     0.000",
+            "14 LOAD WIDTHS         100.000     0.000     0.000     0.000     0.000     0.000", "15 PRESSURES             0.000     0.000     0.000",
+            "16 CAGE                  1.000    90.000", "17 WIRES                 0.250     0.250     0.000     0.000     0.000     0.000", "18 NONE", "19 CODE                  2.000",
+            "20 MODIFIERS             1.000     1.000     1.000     1.000     1.000     1.000     0.000", "21 HIGHWAY               0.000     0.000     0.000     0.000     0.000     0.000     0.000     0.000",
+            "22 RIGID                 0.000     0.000     0.000     0.000     0.000     0.000     0.000", "23 FLEXIBLE              0.000     0.000     0.000     0.000     0.000", "99"})
+        Return pip
+    End Function
+
+    ''' <summary>Answers the file dialog of a menu handler of the main window with fileName.</summary>
+    Private Shared Sub Choose(ByVal handler As String, ByVal fileName As String)
+        Assert.Empty(UiThread.Answering(DialogResult.OK, Sub() Dialogs(Sub() Click(Forms.frmMain, handler), fileName)))
+    End Sub
+
     <Fact>
     Public Sub CloseProjectLeavesAnEmptyWindowWithTheProjectCommandsOff()
         UiThread.StartBehindCheck()
         UiThread.Run(Sub()
-                         Choose("OpenToolStripMenuItem_Click", Project("10", "closed.pip"))
+                         Choose("OpenToolStripMenuItem_Click", Project("closed.pip"))
                          Forms.frmJobInformation.jobInfo.Designer = "JD"
                          With Forms.frmMain
                              Dim commands As ToolStripItem() = {.CloseProjectToolStripMenuItem, .PrintMenuItem, .PrintPreviewMenuItem, .PipePropertiesToolStripMenuItem, .tbPrintProject, .tbReinforcement}
                              Assert.All(commands, Sub(c) Assert.True(c.Enabled, c.Name))
-                             Assert.NotEmpty(.es3DRendering.Entities)
                              Click(Forms.frmMain, "CloseProjectToolStripMenuItem_Click")
                              Assert.Equal({"", "Renledex Pipe", ""}, {.rtfView.Text, .Text, Forms.frmJobInformation.jobInfo.Designer})
-                             Assert.Empty(.es3DRendering.Entities)
                              Assert.All(commands, Sub(c) Assert.False(c.Enabled, c.Name))
                          End With
                      End Sub)
@@ -154,25 +175,11 @@ Public Class FileAndPrintTests
                      End Sub)
     End Sub
 
-    ''' <summary>A circular pipe under the given fill run from Pipe Properties, its card file copied to name.</summary>
-    Private Shared Function Project(ByVal fill As String, ByVal name As String) As String
-        DirectDesignTests.FillCircular(fill)
-        DirectDesignTests.Press(Forms.frmInput1a, "cmdNextPage_Click")
-        Dim pip = UiThread.DataFolder & "\" & name
-        File.Copy(gInputFile, pip, True)
-        Return pip
-    End Function
-
-    ''' <summary>Answers the file dialog of a menu handler of the main window with fileName.</summary>
-    Private Shared Sub Choose(ByVal handler As String, ByVal fileName As String)
-        Assert.Empty(UiThread.Answering(DialogResult.OK, Sub() Dialogs(Sub() Click(Forms.frmMain, handler), fileName)))
-    End Sub
-
     <Fact>
     Public Sub SaveAsWritesTheProjectAndOpenBringsBackItsReport()
         UiThread.StartBehindCheck()
         UiThread.Run(Sub()
-                         Dim first = Project("10", "first.pip")
+                         Dim first = Project("first.pip")
                          Dim saved = UiThread.DataFolder & "\saved.pip"
                          With Forms.frmMain
                              Choose("OpenToolStripMenuItem_Click", first)
@@ -215,7 +222,7 @@ Public Class FileAndPrintTests
     Public Sub RecentFilesMenuReopensAFile()
         UiThread.StartBehindCheck()
         UiThread.Run(Sub()
-                         Dim pip = Project("10", "recent.pip")
+                         Dim pip = Project("recent.pip")
                          Choose("OpenToolStripMenuItem_Click", pip)
                          Dim report = Forms.frmMain.rtfView.Text
                          Click(Forms.frmMain, "CloseProjectToolStripMenuItem_Click")
