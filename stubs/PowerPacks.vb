@@ -58,8 +58,8 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
             Using doc As New PrintDocument(), f As New Font(FontName, FontSize)
                 AddHandler doc.PrintPage,
                     Sub(sender As Object, e As PrintPageEventArgs)
-                        ' In points (0.72 a hundredth of an inch): libgdiplus puts printed text at
-                        ' one point per display unit.
+                        ' Drawn in points (a hundredth of an inch is 0.72 pt): libgdiplus puts printed
+                        ' text at one point per display unit, 1.39 times too far out.
                         e.Graphics.PageUnit = GraphicsUnit.Point
                         Dim y As Single = e.MarginBounds.Top * 0.72F
                         For Each line As String In m_Pages(page)
