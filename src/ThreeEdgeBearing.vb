@@ -6,7 +6,8 @@ Imports System.IO
 Imports Microsoft.VisualBasic.Compatibility
 Partial Public Class ThreeEdgeBearing
     Dim bCloseWindow As Boolean
-    Dim B0 As Double
+    ' The width of the section, 12 in. for a foot of pipe, that gives the reinforcing ratio.
+    Dim B0 As Double = 12
     Dim CM As Double
     Dim CMO As Double
     Dim CMP As Double
@@ -641,8 +642,8 @@ Partial Public Class ThreeEdgeBearing
         errStr = String.Format("{0}INDICATING THAT REQUIRED REINFORCEMENT EXCEEDS 0.75 TIMES{1}", errStr, vbCrLf)
         errStr = String.Format("{0}THE BALANCED REINFORCING RATIO.  A THICKER PIPE WALL OR{1}", errStr, vbCrLf)
         errStr = String.Format("{0}HIGHER CONCRETE STRENGTH IS REQUIRED.{1}", errStr, vbCrLf)
-        errStr = String.Format("{0}MAX. ALLOWABLE INSIDE REINF. AT INVERT = {1} {2}{3}", errStr, VB6.Format(Val(errA & "") * conv(unit, 2), "#.###"), conver(unit, 2), vbCrLf)
-        errStr = String.Format("{0}REQUIRED INSIDE REINF. AT INVERT = {1} {2}", errStr, VB6.Format(Val((A1) & "") * conv(unit, 2), "#.###"), conver(unit, 2))
+        errStr = String.Format("{0}MAX. ALLOWABLE INSIDE REINF. AT INVERT = {1} {2}{3}", errStr, VB6.Format(Val(errA & "") * conv(unit, 23), "#.###"), conver(unit, 23), vbCrLf)
+        errStr = String.Format("{0}REQUIRED INSIDE REINF. AT INVERT = {1} {2}", errStr, VB6.Format(Val((A1) & "") * conv(unit, 23), "#.###"), conver(unit, 23))
         MsgBox(errStr)
         Exit Sub
 640:
@@ -776,8 +777,8 @@ Partial Public Class ThreeEdgeBearing
         errStr = String.Format("{0}INDICATING THAT REQUIRED REINFORCEMENT EXCEEDS 0.75 TIMES{1}", errStr, vbCrLf)
         errStr = String.Format("{0}THE BALANCED REINFORCING RATIO.  A THICKER PIPE WALL OR{1}", errStr, vbCrLf)
         errStr = String.Format("{0}HIGHER CONCRETE STRENGTH IS REQUIRED.{1}", errStr, vbCrLf)
-        errStr = String.Format("{0}MAX. ALLOWABLE INSIDE REINF. AT INVERT = {1} {2}{3}", errStr, VB6.Format(Val(errN & "") * conv(unit, 2), "#.###"), conver(unit, 2), vbCrLf)
-        errStr = String.Format("{0}SPECIFIED INSIDE REINF. AT INVERT = {1} {2}", errStr, VB6.Format(Val((INAREA) & "") * conv(unit, 2), "#.###"), conver(unit, 2))
+        errStr = String.Format("{0}MAX. ALLOWABLE INSIDE REINF. AT INVERT = {1} {2}{3}", errStr, VB6.Format(Val(errN & "") * conv(unit, 23), "#.###"), conver(unit, 23), vbCrLf)
+        errStr = String.Format("{0}SPECIFIED INSIDE REINF. AT INVERT = {1} {2}", errStr, VB6.Format(Val((INAREA) & "") * conv(unit, 23), "#.###"), conver(unit, 23))
         MsgBox(errStr)
         Exit Sub
 830:
@@ -879,24 +880,133 @@ Partial Public Class ThreeEdgeBearing
         sPadText = retString
     End Function
 
+    ''' <summary>
+    ''' Writes a three-edge-bearing project file. frmMain.OpenFile finds "3EB" in columns 15 to 34
+    ''' of the first line. Values are kept in inches, psi and lbs/ft/ft, as the calculation holds
+    ''' them; CalcTask is written as "1" (analysis) or "2" (design), which Calc3EB starts from.
+    ''' </summary>
     Public Function SavePIPFile(ByVal sFileName As String) As Boolean
-        Throw New NotImplementedException()
+        Dim fn As Short = FreeFile()
+        FileOpen(fn, sFileName, OpenMode.Output)
+        PrintLine(fn, Space(14) & "3EB")
+        WriteLine(fn, JDSCP, PSHAPE, DESCRIT, TYPE3T, IIf(TASK = "1" Or TASK = "ANALYSIS", "1", "2"))
+        WriteLine(fn, INDIA, RARCHIN, RARCHCR, WALLT, IRECOVER, ORECOVER, INAREA, RETYPE, FY, FSU, FPRIMEC, N9, S1)
+        WriteLine(fn, PHIF, PHIC, PHID, PHIR, CS, CX, CM, CMO, CW, CSHP, FV_Renamed, STSP, DL01, DLU)
+        FileClose(fn)
+        SavePIPFile = True
     End Function
 
     Public Sub ReadPIPFile(ByVal sFileName As String)
-        Throw New NotImplementedException()
+        Dim fn As Short = FreeFile()
+        FileOpen(fn, sFileName, OpenMode.Input)
+        LineInput(fn)
+        Input(fn, JDSCP) : Input(fn, PSHAPE) : Input(fn, DESCRIT) : Input(fn, TYPE3T) : Input(fn, TASK)
+        Input(fn, INDIA) : Input(fn, RARCHIN) : Input(fn, RARCHCR) : Input(fn, WALLT) : Input(fn, IRECOVER)
+        Input(fn, ORECOVER) : Input(fn, INAREA) : Input(fn, RETYPE) : Input(fn, FY) : Input(fn, FSU)
+        Input(fn, FPRIMEC) : Input(fn, N9) : Input(fn, S1)
+        Input(fn, PHIF) : Input(fn, PHIC) : Input(fn, PHID) : Input(fn, PHIR) : Input(fn, CS) : Input(fn, CX)
+        Input(fn, CM) : Input(fn, CMO) : Input(fn, CW) : Input(fn, CSHP) : Input(fn, FV_Renamed) : Input(fn, STSP)
+        Input(fn, DL01) : Input(fn, DLU)
+        FileClose(fn)
     End Sub
 
+    ''' <summary>
+    ''' Called when frm3EB closes: once a calculation has run on the form's own calc object, a copy
+    ''' of its entries and results becomes the main window's, which Save writes.
+    ''' </summary>
     Public Sub FormClosing()
-        Throw New NotImplementedException()
+        If bCloseWindow Then
+            bCloseWindow = False
+            frmMain.ThreeEdgeBearingCalc = CType(MemberwiseClone(), ThreeEdgeBearing)
+        End If
     End Sub
 
     Private Sub PrintReinfDesCrit()
-        Throw New NotImplementedException()
+        Dim fn As Short = StartReport("REQUIRED REINFORCEMENT FOR SPECIFIED D-LOADS")
+        PrintFigure(fn, "SPECIFIED " & CrackName() & " D-LOAD", DL01, 9)
+        PrintFigure(fn, "SPECIFIED ULTIMATE D-LOAD", DLU, 9)
+        PrintLine(fn)
+        PrintFigure(fn, "INSIDE REINFORCEMENT FOR FLEXURE", R1, 23)
+        PrintFigure(fn, "INSIDE REINFORCEMENT FOR " & CrackName() & " CRACK", R3SPEC, 23)
+        PrintFigure(fn, "INSIDE REINFORCEMENT FOR DIAGONAL TENSION", R2, 23)
+        PrintFigure(fn, "REQUIRED INSIDE REINFORCEMENT AT INVERT", A1, 23)
+        PrintFigure(fn, "REQUIRED OUTSIDE REINFORCEMENT AT SPRINGLINE", R4, 23)
+        PrintFigure(fn, "ULTIMATE D-LOAD FOR RADIAL TENSION", E4, 9)
+        PrintLine(fn)
+        ' Z is 1 when radial tension, and 2 or 3 when diagonal tension, calls for stirrups.
+        If Z = 0 Then
+            PrintLine(fn, "STIRRUPS ARE NOT REQUIRED")
+        Else
+            PrintLine(fn, "STIRRUPS ARE REQUIRED FOR " & IIf(Z = 1, "RADIAL", "DIAGONAL") & " TENSION")
+            PrintFigure(fn, "STIRRUP AREA PER LINE", R8, 23)
+            PrintFigure(fn, "STIRRUP SPACING", STSP, 2)
+            PrintFigure(fn, "LINES OF STIRRUPS AT INVERT", NUMLIN, 0)
+            If PSHAPE = "ARCH    " Then PrintFigure(fn, "LINES OF STIRRUPS AT CROWN", NUMLINCR, 0)
+        End If
+        FileClose(fn)
+        LoadTextToPrint(mTempFileName)
     End Sub
 
     Private Sub PrintDLoadCap()
-        Throw New NotImplementedException()
+        Dim fn As Short = StartReport("D-LOAD CAPACITY FOR SPECIFIED INSIDE REINFORCING")
+        PrintFigure(fn, "SPECIFIED INSIDE REINFORCING AREA", INAREA, 23)
+        PrintLine(fn)
+        PrintFigure(fn, CrackName() & " CRACK D-LOAD", DL01, 9)
+        PrintFigure(fn, "ULTIMATE D-LOAD FOR FLEXURE", DLUF, 9)
+        PrintFigure(fn, "ULTIMATE D-LOAD FOR DIAGONAL TENSION", DLUDT, 9)
+        PrintFigure(fn, "ULTIMATE D-LOAD FOR RADIAL TENSION", DLURT, 9)
+        PrintFigure(fn, "ULTIMATE D-LOAD CAPACITY", Math.Min(DLUF, Math.Min(DLUDT, DLURT)), 9)
+        FileClose(fn)
+        LoadTextToPrint(mTempFileName)
     End Sub
+
+    ''' <summary>
+    ''' Opens the report file and writes its heading and the data the calculation used.
+    ''' </summary>
+    Private Function StartReport(ByVal sTask As String) As Short
+        Dim fn As Short = FreeFile()
+        FileOpen(fn, mTempFileName, OpenMode.Output)
+        PrintLine(fn, "THREE EDGE BEARING " & TASK & ": " & sTask)
+        PrintLine(fn, JDSCP)
+        PrintLine(fn)
+        PrintLine(fn, "PIPE SHAPE" & Space(40) & Trim(PSHAPEF))
+        PrintFigure(fn, "INNER DIAMETER OR SPAN", INDIA, 2)
+        If PSHAPE = "ARCH    " Then
+            PrintFigure(fn, "ARCH PIPE INVERT RADIUS", RARCHIN, 2)
+            PrintFigure(fn, "ARCH PIPE CROWN RADIUS", RARCHCR, 2)
+        End If
+        PrintFigure(fn, "WALL THICKNESS", WALLT, 2)
+        PrintFigure(fn, "INSIDE REINFORCING COVER", IRECOVER, 2)
+        PrintFigure(fn, "OUTSIDE REINFORCING COVER", ORECOVER, 2)
+        PrintLine(fn, "REINFORCING TYPE" & Space(34) & RETYPE & IIf(RETYPE = 3, " " & TYPE3T, ""))
+        PrintFigure(fn, "REINFORCING YIELD STRESS", FY, 13)
+        PrintFigure(fn, "REINFORCING ULTIMATE STRESS", FSU, 13)
+        PrintLine(fn, "DESIGN CRITERIA" & Space(35) & Trim(DESCRIT))
+        PrintFigure(fn, "CONCRETE STRENGTH", FPRIMEC, 13)
+        PrintFigure(fn, "NO. OF REINFORCING LAYERS", N9, 0)
+        PrintFigure(fn, "CIRCUM. REINFORCING SPACING", S1, 2)
+        PrintFigure(fn, "FLEXURAL STRENGTH REDUCTION FACTOR (PHIF)", PHIF, 0)
+        PrintFigure(fn, CrackName() & " CRACK STRENGTH REDUCTION FACTOR (PHIC)", PHIC, 0)
+        PrintFigure(fn, "DIAG. TENS. STRENGTH REDUCTION FACTOR (PHID)", PHID, 0)
+        PrintFigure(fn, "RAD. TENS. STRENGTH REDUCTION FACTOR (PHIR)", PHIR, 0)
+        PrintFigure(fn, "CS (ASO/ASI)", CS, 0)
+        PrintFigure(fn, "CX (FOR INSIDE REINFORCEMENT)", CX, 0)
+        PrintFigure(fn, "DEVELOPABLE STIRRUP STRENGTH", FV_Renamed, 13)
+        PrintFigure(fn, "MAXIMUM STIRRUP SPACING", STSP, 2)
+        PrintFigure(fn, "PIPE WEIGHT", W1, 8)
+        PrintLine(fn)
+        Return fn
+    End Function
+
+    ''' <summary>
+    ''' Writes one report line: the caption, then the value in the current units and their name.
+    ''' </summary>
+    Private Sub PrintFigure(ByVal fn As Short, ByVal sCaption As String, ByVal dValue As Double, ByVal iConv As Short)
+        PrintLine(fn, VB.Left(sCaption & Space(50), 50) & sPadText(dValue * conv(unit, iConv)) & " " & conver(unit, iConv))
+    End Sub
+
+    Private Function CrackName() As String
+        CrackName = IIf(unit = 2, "0.254 MM", "0.01 INCH")
+    End Function
 
 End Class

@@ -12,15 +12,15 @@ Partial Friend Class frm3EB
     '****************************************************************************
     '******************************* FUNCTIONS **********************************
     Public Sub FormToVars()
-        ThreeEdgeBearingCalc.PipeShape = Me.cboPipeShape.Text
+        ThreeEdgeBearingCalc.PipeShape = Me.cboPipeShape.Text.PadRight(8)
         ' Lengths are divided by conv(unit, 2) and stresses by conv(unit, 13). D-loads are
-        ' multiplied by conv(unit, 9) in Run3EBCalc, so keep each direction when changing units.
+        ' divided by conv(unit, 9) in Run3EBCalc.
         ThreeEdgeBearingCalc.InnerDiameter = Val(Me.txtInnerDiameter.Text) / conv(unit, 2)
         ThreeEdgeBearingCalc.ArchInvertRadius = Val(Me.txtArchInvertRadius.Text) / conv(unit, 2)
         ThreeEdgeBearingCalc.ArchCrownRadius = Val(Me.txtArchCrownRadius.Text) / conv(unit, 2)
         ThreeEdgeBearingCalc.WallThickness = Val(Me.txtWallThickness.Text) / conv(unit, 2)
 
-        ThreeEdgeBearingCalc.InnerReinforceArea = Val(Me.txtInsideReinforcingCover.Text) / conv(unit, 2)
+        ThreeEdgeBearingCalc.InsideReinforceCover = Val(Me.txtInsideReinforcingCover.Text) / conv(unit, 2)
         ThreeEdgeBearingCalc.OutsideRinforceCover = Val(Me.txtOutsideReinforcingCover.Text) / conv(unit, 2)
 
         ThreeEdgeBearingCalc.ReinforceType = Val(CStr(CShort(Me.cboReinforcingType.Text)))
@@ -138,7 +138,7 @@ Partial Friend Class frm3EB
 1:      Return InputOK
     End Function
 
-    Public Sub Run3EBCalc()
+    Public Sub Run3EBCalc() Handles cmdCalc.Click
         ' Validation runs first. FormToVars then rewrites every property with the lenient Val
         ' parse, so a failed validation can leave some properties already updated.
         If Not ProcessInput() Then GoTo 1
@@ -157,27 +157,109 @@ Partial Friend Class frm3EB
         End If
         ' Set after FormToVars, so this area is the value Process3EB receives.
         ThreeEdgeBearingCalc.InnerReinforceArea = Val(Me.txtInnerReinforcingArea.Text) / conv(unit, 23)
-        ThreeEdgeBearingCalc.DL01Prop = Val(Me.txtDL01.Text) * conv(unit, 9)
-        ThreeEdgeBearingCalc.DLUProp = Val(Me.txtDLU.Text) * conv(unit, 9)
+        ThreeEdgeBearingCalc.DL01Prop = Val(Me.txtDL01.Text) / conv(unit, 9)
+        ThreeEdgeBearingCalc.DLUProp = Val(Me.txtDLU.Text) / conv(unit, 9)
 
         ThreeEdgeBearingCalc.Process3EB()
 
 1:      Exit Sub
     End Sub
     Private Function ProcessInput_PIPE_GEOMETRY() As Boolean
-        Throw New NotImplementedException()
+        Dim InputOK As Boolean = False
+        If Me.cboPipeShape.SelectedIndex < 0 Then
+            MsgBox("Invalid pipe shape.", MsgBoxStyle.OkOnly)
+            Me.cboPipeShape.Focus()
+            GoTo 1
+        End If
+        ' Calc3EB checks the invert and the crown of an arch at these radii.
+        If Me.cboPipeShape.Text = "ARCH" And (Val(Me.txtArchInvertRadius.Text) = 0 Or Val(Me.txtArchCrownRadius.Text) = 0) Then
+            MsgBox("You must enter values for the arch radii.")
+            Me.txtArchInvertRadius.Focus()
+            GoTo 1
+        End If
+        ' The stirrup check reads these two; FormToVars sets the rest of the geometry.
+        ThreeEdgeBearingCalc.WallThickness = Val(Me.txtWallThickness.Text) / conv(unit, 2)
+        ThreeEdgeBearingCalc.InsideReinforceCover = Val(Me.txtInsideReinforcingCover.Text) / conv(unit, 2)
+        InputOK = True
+1:      Return InputOK
     End Function
 
+    ''' <summary>
+    ''' Fills the form from the main window's calc object, into which File>Open reads a
+    ''' three-edge-bearing file. The diameter goes first: its TextChanged resets the wall thickness.
+    ''' </summary>
     Private Sub LoadFormVars()
-        Throw New NotImplementedException()
+        With frmMain.ThreeEdgeBearingCalc
+            Me.txtJobDescription.Text = .JobDescription
+            Me.cboPipeShape.Text = Trim(.PipeShape)
+            Me.txtInnerDiameter.Text = CStr(.InnerDiameter * conv(unit, 2))
+            Me.txtArchInvertRadius.Text = CStr(.ArchInvertRadius * conv(unit, 2))
+            Me.txtArchCrownRadius.Text = CStr(.ArchCrownRadius * conv(unit, 2))
+            Me.txtWallThickness.Text = CStr(.WallThickness * conv(unit, 2))
+            Me.txtInsideReinforcingCover.Text = CStr(.InsideReinforceCover * conv(unit, 2))
+            Me.txtOutsideReinforcingCover.Text = CStr(.OutsideRinforceCover * conv(unit, 2))
+            Me.cboReinforcingType.Text = CStr(.ReinforceType)
+            Me.cboType3.Text = .ReinforceType3
+            Me.txtReinforcingYieldStress.Text = CStr(.ReinforceYieldStress * conv(unit, 13))
+            Me.txtReinforcingUltimateStress.Text = CStr(.ReinforceUltimateStress * conv(unit, 13))
+            Me.cboDesignCriteria.Text = Trim(.DesignCriteria)
+            Me.txtConcreteStrength.Text = CStr(.ConcreteStrength * conv(unit, 13))
+            Me.txtNoOfReinforcingLayers.Text = CStr(.NumberOfReinforceLayers)
+            Me.txtCircumReinforcingSpacing.Text = CStr(.CircumReinforceSpacing * conv(unit, 2))
+            Me.txtPhiF.Text = CStr(.PhiFProp)
+            Me.txtPhiC.Text = CStr(.PhiCProp)
+            Me.txtPhiD.Text = CStr(.PhiDProp)
+            Me.txtPhiR.Text = CStr(.PhiRProp)
+            Me.txtCs.Text = CStr(.CsProp)
+            Me.txtCx.Text = CStr(.CxProp)
+            Me.txtDevelopableStirrupStrength.Text = CStr(.DevelopableStirrupStrength * conv(unit, 13))
+            Me.txtMaxStirrupSpacing.Text = CStr(.MaxStirrupSpacing * conv(unit, 2))
+            Me.txtInnerReinforcingArea.Text = CStr(.InnerReinforceArea * conv(unit, 23))
+            Me.txtDL01.Text = CStr(.DL01Prop * conv(unit, 9))
+            Me.txtDLU.Text = CStr(.DLUProp * conv(unit, 9))
+            ' Process3EB turns CalcTask "1" into "ANALYSIS".
+            Me.optReqReinforcing.Checked = Not (.CalcTask = "1" Or .CalcTask = "ANALYSIS")
+            Me.optDLoadCap.Checked = Not Me.optReqReinforcing.Checked
+        End With
     End Sub
 
+    ''' <summary>
+    ''' Typical values for a circular pipe with welded wire fabric, given in inches and psi and shown
+    ''' in the current units. The diameter's TextChanged gives the wall thickness; the reinforcing
+    ''' area and the D-loads are left for the user.
+    ''' </summary>
     Private Sub SetFormDefaults()
-        Throw New NotImplementedException()
+        Me.txtJobDescription.Text = ""
+        Me.cboPipeShape.Text = "CIRCULAR"
+        Me.txtArchInvertRadius.Text = ""
+        Me.txtArchCrownRadius.Text = ""
+        Me.txtInnerDiameter.Text = CStr(48 * conv(unit, 2))
+        Me.txtInsideReinforcingCover.Text = CStr(1 * conv(unit, 2))
+        Me.txtOutsideReinforcingCover.Text = CStr(1 * conv(unit, 2))
+        Me.cboReinforcingType.Text = "2"
+        Me.cboType3.Text = "C"
+        Me.txtReinforcingYieldStress.Text = CStr(65000 * conv(unit, 13))
+        Me.txtReinforcingUltimateStress.Text = CStr(75000 * conv(unit, 13))
+        Me.cboDesignCriteria.Text = "ULTIMATE"
+        Me.txtConcreteStrength.Text = CStr(5000 * conv(unit, 13))
+        Me.txtNoOfReinforcingLayers.Text = "1"
+        Me.txtCircumReinforcingSpacing.Text = CStr(2 * conv(unit, 2))
+        Me.txtPhiF.Text = "0.95"
+        Me.txtPhiC.Text = "0.9"
+        Me.txtPhiD.Text = "0.9"
+        Me.txtPhiR.Text = "0.9"
+        Me.txtDevelopableStirrupStrength.Text = Me.txtReinforcingYieldStress.Text
+        Me.txtInnerReinforcingArea.Text = ""
+        Me.txtDL01.Text = ""
+        Me.txtDLU.Text = ""
     End Sub
 
+    ''' <summary>
+    ''' Sets the maximum stirrup spacing to the limit ProcessInput_STIRRUP_DESIGN_CRITERIA allows,
+    ''' 0.75 × PhiD × (0.96 × wall thickness − inside cover), cut down to two decimals.
+    ''' </summary>
     Private Sub UpdateStirrupsUsingGeom()
-        Throw New NotImplementedException()
+        Me.txtMaxStirrupSpacing.Text = CStr(Int(75 * Val(Me.txtPhiD.Text) * (0.96 * Val(Me.txtWallThickness.Text) - Val(Me.txtInsideReinforcingCover.Text))) / 100)
     End Sub
 
 End Class

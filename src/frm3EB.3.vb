@@ -112,10 +112,10 @@ Partial Class frm3EB
         End With
 
 		' The boxes are written from the calc object, never read back here, so every call
-		' overwrites a user's edit of Cs or Cx. With "#.#" the value 0.6 shows as ".6", and the
-		' arch value 0.75 is cut to one decimal place.
-		txtCs.Text = VB6.Format(ThreeEdgeBearingCalc.CsProp, "#.#")
-		txtCx.Text = VB6.Format(ThreeEdgeBearingCalc.CxProp, "#.#")
+		' overwrites a user's edit of Cs or Cx. With "#.##" the value 0.6 shows as ".6", and the
+		' arch value 0.75 keeps both decimal places.
+		txtCs.Text = VB6.Format(ThreeEdgeBearingCalc.CsProp, "#.##")
+		txtCx.Text = VB6.Format(ThreeEdgeBearingCalc.CxProp, "#.##")
 
 		Return True
     End Function

@@ -286,6 +286,7 @@ Friend Class frmPrint
             If Line_Count > 60 Then
                 Page_Count = Page_Count + 1
                 ReDim Preserve mPages(Page_Count)
+                mPages(Page_Count).First = a_Bit
                 Line_Count = 1
             ElseIf Strings.Left(strBuffer(a_Bit), 1) = Chr(12) Then
                 If a_Bit > 0 Then
@@ -491,8 +492,19 @@ Friend Class frmPrint
         frmMain.rtfView.Text = sb.ToString()
     End Sub
 
+    ''' <summary>
+    ''' Draws the lines of the current page on the picture, one space's height apart, as
+    ''' WriteToScreen_3EB sized it.
+    ''' </summary>
     Private Sub ShowPage_3EB()
-        Throw New NotImplementedException()
+        Dim fnt As New Font(Print_Win.Font.Name, Print_Win.Font.Size)
+        With Print_Win.CreateGraphics
+            .Clear(Print_Win.BackColor)
+            Dim lineHeight As Single = .MeasureString(" ", fnt).Height
+            For i As Integer = mPages(mCurPage).First To mPages(mCurPage).Last
+                .DrawString(strBuffer(i), fnt, Brushes.Black, 0, (i - mPages(mCurPage).First) * lineHeight)
+            Next i
+        End With
     End Sub
 
 End Class
