@@ -40,9 +40,11 @@ Public Class ThreeEdgeBearingTests
                              Assert.True(Fig(Calc(f, "txtInsideReinforcingCover", "1.5"), flexure) < Fig(a2, flexure))
 
                              f.optReqReinforcing.Checked = True
-                             Const inside As String = "REQUIRED INSIDE REINFORCEMENT AT INVERT"
-                             Dim d1 As String = Calc(f, "txtInsideReinforcingCover", "1", "txtDL01", "1350", "txtDLU", "2000")
+                             Const inside As String = "INSIDE REINFORCEMENT FOR FLEXURE"
+                             ' Designed for the crack D-load that 0.5 sq.in./ft gave, the crack needs about as much.
+                             Dim d1 As String = Calc(f, "txtInsideReinforcingCover", "1", "txtDL01", CStr(Fig(a1, "0.01 INCH CRACK D-LOAD")), "txtDLU", "2000")
                              Assert.StartsWith("THREE EDGE BEARING DESIGN", d1)
+                             Assert.InRange(Fig(d1, "INSIDE REINFORCEMENT FOR 0.01 INCH CRACK"), 0.49, 0.52)
                              Assert.True(Fig(Calc(f, "txtDLU", "3000"), inside) > Fig(d1, inside))
                              Dim shown As List(Of String) = UiThread.Answering(DialogResult.OK, Sub() Assert.Equal("", Calc(f, "txtDLU", "0")))
                              Assert.Equal({"You must enter values for D-loads."}, shown)
