@@ -234,15 +234,16 @@ Partial Friend Class frm3EB
         Me.txtArchInvertRadius.Text = ""
         Me.txtArchCrownRadius.Text = ""
         Me.txtInnerDiameter.Text = CStr(48 * conv(unit, 2))
-        Me.txtInsideReinforcingCover.Text = CStr(1 * conv(unit, 2))
-        Me.txtOutsideReinforcingCover.Text = CStr(1 * conv(unit, 2))
+        Me.txtInsideReinforcingCover.Text = DEFDATA(22)
+        Me.txtOutsideReinforcingCover.Text = DEFDATA(23)
         Me.cboReinforcingType.Text = "2"
         Me.cboType3.Text = "C"
-        Me.txtReinforcingYieldStress.Text = CStr(65000 * conv(unit, 13))
+        ' The saved defaults hold strengths in ksi or MPa; this form takes psi or MPa.
+        Me.txtReinforcingYieldStress.Text = CStr(Val(DEFDATA(0)) * 1000 * conv(unit, 13) / conv(unit, 17))
         Me.txtReinforcingUltimateStress.Text = CStr(75000 * conv(unit, 13))
         Me.cboDesignCriteria.Text = "ULTIMATE"
-        Me.txtConcreteStrength.Text = CStr(5000 * conv(unit, 13))
-        Me.txtNoOfReinforcingLayers.Text = "1"
+        Me.txtConcreteStrength.Text = CStr(Val(DEFDATA(3)) * 1000 * conv(unit, 13) / conv(unit, 17))
+        Me.txtNoOfReinforcingLayers.Text = DEFDATA(2)
         Me.txtCircumReinforcingSpacing.Text = CStr(2 * conv(unit, 2))
         Me.txtPhiF.Text = "0.95"
         Me.txtPhiC.Text = "0.9"

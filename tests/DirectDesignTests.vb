@@ -145,8 +145,6 @@ Public Class DirectDesignTests
                          Assert.Equal({"Conversion from string """" to type 'Double' is not valid."}, Press(Forms.frmInput1a, "cmdNextPage_Click"))
                          Assert.False(File.Exists(TmpPip))
                          Assert.Equal("previous report", Report())
-                         ' No project is left open for the tests that follow.
-                         Forms.frmMain.rtfView.Text = ""
                      End Sub)
     End Sub
 

@@ -104,6 +104,11 @@ Public Module UiThread
         Run(Sub()
                 With PipeCar_Redux.My.Forms.frmMain
                     If String.IsNullOrEmpty(.DataDir) Then .DataDir = DataFolder
+                    ' Each test starts with no project open, as after start: a report or run files
+                    ' left by another test would be recomputed by the dialogs that refresh a report.
+                    .rtfView.Text = ""
+                    PipeCar_Redux.Module1.gInputFile = Nothing
+                    PipeCar_Redux.Module1.gOutputFile = Nothing
                 End With
             End Sub)
     End Sub
