@@ -69,17 +69,21 @@ Public Class WizardTests
     ''' <summary>
     ''' File>New for a circular pipe of the inside diameter given under 3 ft of fill, SIDD type 1:
     ''' the steps up to the live-load page, the load chosen there and the steps of its dialog, then
-    ''' Next to the cage page, whose OK runs the report.
+    ''' Next to the cage page, whose OK runs the report. With back, Previous is taken once on the
+    ''' settings page and once on the cage page.
     ''' </summary>
-    Private Shared Function NewProject(ByVal project As String, ByVal agency As Integer, ByVal inner As String, ByVal liveLoad As String, ByVal cage As Action, ByVal ParamArray dialog() As (Type, Action)) As List(Of String)
+    Private Shared Function NewProject(ByVal project As String, ByVal back As Boolean, ByVal agency As Integer, ByVal inner As String, ByVal liveLoad As String, ByVal cage As Action, ByVal ParamArray dialog() As (Type, Action)) As List(Of String)
         Dim steps As New List(Of (Type, Action)) From {
             (GetType(frmJobInformation), Sub()
                                              Forms.frmJobInformation.txtProject.Text = project
                                              Forms.frmJobInformation.btnNext.PerformClick()
-                                         End Sub),
+                                         End Sub)}
+        If back Then steps.AddRange(GoingBack(GetType(frmProjectSettings), Function() Forms.frmProjectSettings.btnPrevious, GetType(frmJobInformation), Function() Forms.frmJobInformation.btnNext))
+        steps.AddRange({
             (GetType(frmProjectSettings), Sub()
                                               With Forms.frmProjectSettings
-                                                  Assert.True(.grpProjectType.Enabled And .optDirectDesign.Checked And .btnNext.Visible)
+                                                  Assert.True(.grpProjectType.Enabled And .btnNext.Visible)
+                                                  .optDirectDesign.Checked = True
                                                   .cmbAgency.SelectedIndex = agency
                                                   .btnNext.PerformClick()
                                               End With
@@ -96,9 +100,10 @@ Public Class WizardTests
                                       Forms.frmInput2a.txtVAF.Text = "1.35" : Forms.frmInput2a.txtHAF.Text = "0.45"
                                       Forms.frmInput2a.btnNext.PerformClick()
                                   End Sub),
-            (GetType(frmInput2b), Sub() Forms.frmInput2b.cboLLT.SelectedIndex = Forms.frmInput2b.cboLLT.FindStringExact(liveLoad))}
+            (GetType(frmInput2b), Sub() Forms.frmInput2b.cboLLT.SelectedIndex = Forms.frmInput2b.cboLLT.FindStringExact(liveLoad))})
         steps.AddRange(dialog)
         steps.Add((GetType(frmInput2b), Sub() Forms.frmInput2b.btnNext.PerformClick()))
+        If back Then steps.AddRange(GoingBack(GetType(frmInput2c), Function() Forms.frmInput2c.btnPrevious, GetType(frmInput2b), Function() Forms.frmInput2b.btnNext))
         steps.Add((GetType(frmInput2c), Sub()
                                             cage()
                                             Forms.frmInput2c.cmdOK.PerformClick()
@@ -106,6 +111,14 @@ Public Class WizardTests
         ' The pages hold the defaults that start loads into them.
         LoadDefaults()
         Return Walk("NewToolStripMenuItem_Click", steps.ToArray())
+    End Function
+
+    ''' <summary>
+    ''' Previous on page, then Next on the step before once that step is up again: the user's click
+    ''' comes after the dialog closed.
+    ''' </summary>
+    Private Shared Function GoingBack(ByVal page As Type, ByVal previous As Func(Of Button), ByVal before As Type, ByVal [next] As Func(Of Button)) As (Type, Action)()
+        Return {(page, Sub() previous().PerformClick()), (before, Sub() Exit Sub), (before, Sub() [next]().PerformClick())}
     End Function
 
     ''' <summary>What the tests here change in the shared forms and settings, put back for the others.</summary>
@@ -116,6 +129,8 @@ Public Class WizardTests
         Forms.frmInput2a.cbDesign.SelectedIndex = CInt(DEFDATA(46))
         Handler(Forms.frmInput2a, "cbDesign_SelectedIndexChanged")
         Forms.frmMain.rtfView.Text = ""
+        Forms.frmMain.m_bDirectDesignOpen = False
+        Forms.frmMain.m_bThreeEdgeDesignOpen = False
     End Sub
 
     ''' <summary>Runs body behind the licence check, then puts back what the tests here change.</summary>
@@ -148,7 +163,7 @@ Public Class WizardTests
                                       .cmdClose.PerformClick()
                                   End With
                               End Sub
-                Assert.Empty(NewProject("Wizard H", 1, "12", "HIGHWAY", cage, (GetType(frmLLP1), highway)))
+                Assert.Empty(NewProject("Wizard H", True, 1, "12", "HIGHWAY", cage, (GetType(frmLLP1), highway)))
                 Assert.False(Application.OpenForms.Cast(Of Form).Any(Function(f) f.Modal))
                 Assert.Equal("Wizard H", File.ReadAllLines(TmpPip)(0))
                 Assert.Equal({12, 0, 3}, Card(1).Take(3))
@@ -191,7 +206,7 @@ Public Class WizardTests
                                     .cmdClose.PerformClick()
                                 End With
                             End Sub
-                NewProject("Wizard A", 0, "48", "AIRCRAFT OR OTHER", Sub() Forms.frmInput2c.SetCageType(1), (GetType(frmLLP2), rigid))
+                NewProject("Wizard A", False, 0, "48", "AIRCRAFT OR OTHER", Sub() Forms.frmInput2c.SetCageType(1), (GetType(frmLLP2), rigid))
                 Assert.Equal(2, Card(13)(0))
                 Assert.Equal({1, 50, 0, 12, 4000, 0.15, 200}, Card(22).Take(7))
                 Assert.Equal(1, Card(23)(0))
@@ -231,6 +246,28 @@ Public Class WizardTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AThreeEdgeBearingProjectGoesOnToFrm3EB()
+        Restoring(
+            Sub()
+                Dim threeEdge = Sub()
+                                    ' Still no design open, so a new project's frm3EB starts from its defaults.
+                                    Assert.False(Forms.frmMain.m_bThreeEdgeDesignOpen Or Forms.frmMain.m_bDirectDesignOpen)
+                                    Forms.frm3EB.cmdExit.PerformClick()
+                                End Sub
+                Dim shown = Walk("NewToolStripMenuItem_Click",
+                                 (GetType(frmJobInformation), Sub() Forms.frmJobInformation.btnNext.PerformClick()),
+                                 (GetType(frmProjectSettings), Sub()
+                                                                   Forms.frmProjectSettings.opt3EB.Checked = True
+                                                                   Forms.frmProjectSettings.btnNext.PerformClick()
+                                                               End Sub),
+                                 (GetType(frm3EB), threeEdge))
+                Assert.Equal({"Exit 3EB calculation?"}, shown)
+                Assert.True(Forms.frmMain.m_bThreeEdgeDesignOpen And Not Forms.frmMain.m_bDirectDesignOpen)
+                Assert.Equal("Three Edge Bearing", Forms.frmMain.tslCalcType.Text)
+            End Sub)
+    End Sub
+
     ''' <summary>A page step: box shows the project's value was, takes now, and ok is pressed.</summary>
     Private Shared Function Edit(ByVal box As TextBox, ByVal was As String, ByVal now As String, ByVal ok As Button) As Action
         Return Sub()
@@ -244,7 +281,7 @@ Public Class WizardTests
     Public Sub EachInputMenuItemOpensItsPageWithTheProjectAndItsOkRecomputes()
         Restoring(
             Sub()
-                NewProject("Menu job", 0, "24", "NONE", Sub() Forms.frmInput2c.SetCageType(1))
+                NewProject("Menu job", False, 0, "24", "NONE", Sub() Forms.frmInput2c.SetCageType(1))
                 Dim items As (start As String, page As Type, act As Action)() = {
                     ("JobInformationToolStripMenuItem_Click", GetType(frmJobInformation), Edit(Forms.frmJobInformation.txtProject, "Menu job", "Menu job 2", Forms.frmJobInformation.btnOk)),
                     ("ProjectSettingsToolStripMenuItem_Click", GetType(frmProjectSettings),
