@@ -14,7 +14,7 @@ Friend Class frmInput2c
         "Inside cover:22|Outside cover:23|Inside cage diameter:24|Outside cage diameter:25||||Inside cage spacing:26|Outside cage spacing:27",
         "Cover:22||Cage diameter:24|||||Cage spacing:26|",
         "Inside cover:22|Outside cover:23|Elliptical cage diameter:24|||||Elliptical cage spacing:26|",
-        "Inside cover:22|Outside cover:23|Inside cage diameter:24|Inside mat diameter at invert:36|Inside mat diameter at crown:36|Outside cage diameter:25|Outside mat diameter at springline:37|Elliptical spacing:26|Outside cage spacing:27",
+        "Inside cover:22|Outside cover:23|Inside cage diameter:24|Inside mat diameter at invert:36|Inside mat diameter at crown:36|Outside cage diameter:25|Outside mat diameter at springline:37|Inside cage spacing:26|Outside cage spacing:27",
         "Inside cover:22|Elliptical cage outside cover:23|Circular cage diameter:24|Elliptical cage diameter:25||||Circular cage spacing:26|Elliptical cage spacing:27",
         "Inside cover:22|Outside cover:23|Inside cage diameter:24|Outside cage diameter:25|Elliptical cage diameter:25|||Elliptical cage spacing:26|Outside cage spacing:27"}
 
