@@ -54,6 +54,21 @@ Friend Class frmProjectSettings
             ' flag is set once the dialog is done.
             frm3EB.ShowDialog(frmMain)
             frmMain.m_bThreeEdgeDesignOpen = True
+            ' Its first report turns on the project commands, as OpenFile does for an opened one.
+            If frmMain.rtfView.Text <> "" Then
+                With frmMain
+                    .SaveToolStripMenuItem.Enabled = Not .m_bDemoMode
+                    .SaveAsToolStripMenuItem.Enabled = Not .m_bDemoMode
+                    .tbSaveProject.Enabled = Not .m_bDemoMode
+                    .PrintMenuItem.Enabled = True
+                    .PrintPreviewMenuItem.Enabled = True
+                    .tbPrintProject.Enabled = True
+                    .tbPrintPreview.Enabled = True
+                    .CloseProjectToolStripMenuItem.Enabled = True
+                    .ThreeEdgeBearingToolStripMenuItem.Enabled = True
+                    .tbThreeEdgeBearing.Enabled = True
+                End With
+            End If
         End If
     End Sub
 

@@ -253,6 +253,8 @@ Public Class WizardTests
                 Dim threeEdge = Sub()
                                     ' Still no design open, so a new project's frm3EB starts from its defaults.
                                     Assert.False(Forms.frmMain.m_bThreeEdgeDesignOpen Or Forms.frmMain.m_bDirectDesignOpen)
+                                    Forms.frm3EB.txtInnerReinforcingArea.Text = "0.5"
+                                    Forms.frm3EB.cmdCalc.PerformClick()
                                     Forms.frm3EB.cmdExit.PerformClick()
                                 End Sub
                 Dim shown = Walk("NewToolStripMenuItem_Click",
@@ -265,6 +267,12 @@ Public Class WizardTests
                 Assert.Equal({"Exit 3EB calculation?"}, shown)
                 Assert.True(Forms.frmMain.m_bThreeEdgeDesignOpen And Not Forms.frmMain.m_bDirectDesignOpen)
                 Assert.Equal("Three Edge Bearing", Forms.frmMain.tslCalcType.Text)
+                ' The report turned on its project's commands; demo mode keeps Save off.
+                With Forms.frmMain
+                    Assert.StartsWith("THREE EDGE BEARING", .rtfView.Text)
+                    Assert.True(.CloseProjectToolStripMenuItem.Enabled And .ThreeEdgeBearingToolStripMenuItem.Enabled And .PrintMenuItem.Enabled)
+                    Assert.False(.SaveToolStripMenuItem.Enabled)
+                End With
             End Sub)
     End Sub
 
