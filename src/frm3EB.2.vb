@@ -224,9 +224,10 @@ Partial Friend Class frm3EB
     End Sub
 
     ''' <summary>
-    ''' Typical values for a circular pipe with welded wire fabric, given in inches and psi and shown
-    ''' in the current units. The diameter's TextChanged gives the wall thickness; the reinforcing
-    ''' area and the D-loads are left for the user.
+    ''' A new circular pipe: covers, strengths and layers from the saved defaults (DEFDATA), the
+    ''' rest typical values given in inches and psi, all shown in the current units. The diameter's
+    ''' TextChanged gives the wall thickness; the reinforcing area and the D-loads are left for the
+    ''' user.
     ''' </summary>
     Private Sub SetFormDefaults()
         Me.txtJobDescription.Text = ""

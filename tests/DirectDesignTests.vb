@@ -41,8 +41,6 @@ Public Class DirectDesignTests
     ''' <summary>A double circular cage (type 1, covers 1 in.), the same for every pipe here.</summary>
     Private Shared Sub FillCage()
         With Forms.frmInput2c
-            ' The six cage types in type order, where the form does not list them yet.
-            If .cboCageType.Items.Count = 0 Then .cboCageType.Items.AddRange({"1", "2", "3", "4", "5", "6"})
             .cboCageType.SelectedIndex = 0
             .txtAngle.Text = "90" : .txtCC1.Text = "1" : .txtCC2.Text = "1"
             .txtRD1.Text = "0.25" : .txtRD2.Text = "0.25" : .txtMRS1.Text = "2" : .txtMRS2.Text = "2"

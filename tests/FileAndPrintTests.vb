@@ -78,8 +78,6 @@ Public Class FileAndPrintTests
     ''' <summary>Writes a direct-design project (48 in. circular pipe, SIDD type 1, 10 ft fill) to name in the data folder.</summary>
     Private Shared Function Project(ByVal name As String) As String
         Dim pip = UiThread.DataFolder & "\" & name
-        ' The six cage types in type order, where the form does not list them yet (its Load fills them).
-        If Forms.frmInput2c.cboCageType.Items.Count = 0 Then Forms.frmInput2c.cboCageType.Items.AddRange({"1", "2", "3", "4", "5", "6"})
         File.WriteAllLines(pip, {"Culvert", "1 GEOMETRY              48.000     0.000    10.000", "2 OFFSETS                0.000     0.000     0.000     0.000",
             "3 WALL/SYSTEM            5.000     4.000     0.000     1.000", "4 ANGLES                 0.000     0.000     0.000",
             "5 UNIT WEIGHTS         120.000   150.000    62.400     1.350", "6 FLUID                 48.000     0.000     0.450", "7 STRENGTHS             65.000     5.000",
