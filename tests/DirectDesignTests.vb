@@ -12,10 +12,10 @@ Public Class DirectDesignTests
     Private Shared ReadOnly Stirrups As New List(Of String)
 
     ''' <summary>
-    ''' Runs a form's own handler as its button does, answering any message with OK and leaving the
-    ''' stirrup dialog with Continue. Returns the messages shown.
+    ''' Clicks a button or menu item, answering any message with OK and leaving the stirrup dialog
+    ''' with Continue. Returns the messages shown.
     ''' </summary>
-    Friend Shared Function Press(ByVal form As Form, ByVal handler As String) As List(Of String)
+    Friend Shared Function Press(ByVal button As Object) As List(Of String)
         Stirrups.Clear()
         Using t As New Windows.Forms.Timer With {.Interval = 50}
             AddHandler t.Tick, Sub()
@@ -25,7 +25,7 @@ Public Class DirectDesignTests
                                    Next
                                End Sub
             t.Start()
-            Return UiThread.Answering(DialogResult.OK, Sub() form.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(form, {form, EventArgs.Empty}))
+            Return UiThread.Answering(DialogResult.OK, Sub() UiThread.Raise(button))
         End Using
     End Function
 
@@ -81,10 +81,10 @@ Public Class DirectDesignTests
         UiThread.StartBehindCheck()
         UiThread.Run(Sub()
                          Forms.frmJobInformation.txtProject.Text = "Bridge 12"
-                         Press(Forms.frmJobInformation, "btnOk_Click")
+                         Press(Forms.frmJobInformation.btnOk)
                          FillCircular("10")
                          Forms.frmInput2a.txtDT.Text = "0.8"
-                         Assert.Empty(Press(Forms.frmInput1a, "cmdNextPage_Click"))
+                         Assert.Empty(Press(Forms.frmInput1a.cmdNextPage))
                          Assert.Equal(TmpPip, gInputFile)
                          Assert.StartsWith("Bridge 12" & vbCrLf & "1 GEOMETRY              48.000     0.000    10.000", File.ReadAllText(TmpPip).Replace(vbLf, vbCrLf).Replace(vbCr & vbCr, vbCr))
                          Assert.Contains("JOB: Bridge 12", Report())
@@ -95,16 +95,16 @@ Public Class DirectDesignTests
                          Dim invert10 As String = LineOf("INVERT- INSIDE REINFORCING")
 
                          Forms.frmInput2a.txtHEF.Text = "20"
-                         Press(Forms.frmInput1a, "cmdNextPage_Click")
+                         Press(Forms.frmInput1a.cmdNextPage)
                          Assert.EndsWith("20.00", LineOf("HEIGHT OF FILL ABOVE CROWN"))
                          Assert.NotEqual(invert10, LineOf("INVERT- INSIDE REINFORCING"))
 
                          ' The paging buttons of the output viewer show one titled page at a time.
                          Dim viewer As New frmPrint With {.FileToPrint = gOutputFile}
                          viewer.DoPrint(False)
-                         Press(viewer, "cmdLast_Click")
+                         Press(viewer.cmdLast)
                          Assert.Matches("^        RENLEDEX PIPE - TMP.* - Page [2-9]\r?\n\r?\n", Report())
-                         Press(viewer, "cmdFirst_Click")
+                         Press(viewer.cmdFirst)
                          Assert.Matches("^        RENLEDEX PIPE - TMP.* - Page 1\r?\n\r?\n     RENLEDEX PIPE Version", Report())
                      End Sub)
     End Sub
@@ -114,7 +114,7 @@ Public Class DirectDesignTests
         UiThread.StartBehindCheck()
         UiThread.Run(Sub()
                          FillElliptical()
-                         Assert.Empty(Press(Forms.frmInput2b, "cmdPrevious_Click"))
+                         Assert.Empty(Press(Forms.frmInput2b.cmdOk))
                          Assert.Contains("23.0 INCH SPAN X  14.0 INCH RISE REINFORCED ELLIPTICAL CONCRETE PIPE", Report())
                          Assert.EndsWith("RADIAL LOAD SYSTEM", LineOf("LOAD SYSTEM"))
                          Assert.EndsWith(" 90", LineOf("BEDDING ANGLE, DEGREES"))
@@ -133,14 +133,14 @@ Public Class DirectDesignTests
                          Forms.frmInput1a.txtInner.Text = "10"
                          File.Delete(TmpPip)
                          Forms.frmMain.rtfView.Text = "previous report"
-                         Assert.Equal({"DIAMETER MUST BE GREATER THAN 12 IN."}, Press(Forms.frmInput1a, "cmdNextPage_Click"))
+                         Assert.Equal({"DIAMETER MUST BE GREATER THAN 12 IN."}, Press(Forms.frmInput1a.cmdNextPage))
 
                          FillElliptical()
                          Forms.frmInput1a.txtSpring.Text = "20"
-                         Assert.Equal({"SPRINGLINE RADIUS MUST BE < CROWN RADIUS."}, Press(Forms.frmInput1a, "cmdNextPage_Click"))
+                         Assert.Equal({"SPRINGLINE RADIUS MUST BE < CROWN RADIUS."}, Press(Forms.frmInput1a.cmdNextPage))
                          ' A blank fill cannot be written to the card file.
                          FillCircular("")
-                         Assert.Equal({"Conversion from string """" to type 'Double' is not valid."}, Press(Forms.frmInput1a, "cmdNextPage_Click"))
+                         Assert.Equal({"Conversion from string """" to type 'Double' is not valid."}, Press(Forms.frmInput1a.cmdNextPage))
                          Assert.False(File.Exists(TmpPip))
                          Assert.Equal("previous report", Report())
                      End Sub)
@@ -153,7 +153,7 @@ Public Class DirectDesignTests
                          Dim saved As String = Settings.DefaultReport
                          Try
                              FillCircular("10")
-                             Press(Forms.frmInput1a, "cmdNextPage_Click")
+                             Press(Forms.frmInput1a.cmdNextPage)
                              Dim kinds = {"Summary", "Total Loads", "Applied Pressures", "Computer Geometry"}
                              Dim marks = {"CULVERT DESIGN SUMMARY", "TOTAL APPLIED SERVICE LOADS ON PIPE", "AT EACH JOINT, KIPS", "JOINT COORDINATES"}
                              For i As Integer = 0 To 3
@@ -177,11 +177,11 @@ Public Class DirectDesignTests
         UiThread.Run(Sub()
                          frmJobInformation.jobInfo.Project = "Culvert 7"
                          FillElliptical()
-                         Press(Forms.frmInput2b, "cmdPrevious_Click")
+                         Press(Forms.frmInput2b.cmdOk)
                          Dim copy As String = UiThread.DataFolder & "\copy.pip"
                          File.Copy(TmpPip, copy, True)
                          FillCircular("30")
-                         Press(Forms.frmInput1a, "cmdNextPage_Click")
+                         Press(Forms.frmInput1a.cmdNextPage)
 
                          frmJobInformation.jobInfo.Project = ""
                          Assert.Empty(UiThread.Answering(DialogResult.OK, Sub() ReadPIPFile(copy)))
@@ -203,12 +203,12 @@ Public Class DirectDesignTests
         UiThread.StartBehindCheck()
         UiThread.Run(Sub()
                          FillCircular("10")
-                         Press(Forms.frmInput1a, "cmdNextPage_Click")
+                         Press(Forms.frmInput1a.cmdNextPage)
                          Assert.False(DoPipeStir())
                          Assert.Empty(Stirrups)
 
                          Forms.frmInput2a.txtHEF.Text = "60"
-                         Press(Forms.frmInput1a, "cmdNextPage_Click")
+                         Press(Forms.frmInput1a.cmdNextPage)
                          Assert.True(DoPipeStir())
                          Assert.Equal({"Section - 1 of 2"}, Stirrups)
                          Assert.Contains("STIRRUP REINFORCING IS REQUIRED", Report())

@@ -5,6 +5,7 @@ Imports PipeCar_Redux.My
 Public Class FileAndPrintTests
     Private Shared ReadOnly PdfFolder As String = "/var/spool/cups-pdf/" & Environment.UserName
 
+    ''' <summary>Demo mode keeps Open and Save disabled for a user: their handlers are driven directly.</summary>
     Private Shared Sub Click(ByVal target As Object, ByVal handler As String)
         target.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {target, EventArgs.Empty})
     End Sub
@@ -105,7 +106,7 @@ Public Class FileAndPrintTests
                          With Forms.frmMain
                              Dim commands As ToolStripItem() = {.CloseProjectToolStripMenuItem, .PrintMenuItem, .PrintPreviewMenuItem, .PipePropertiesToolStripMenuItem, .tbPrintProject, .tbReinforcement}
                              Assert.All(commands, Sub(c) Assert.True(c.Enabled, c.Name))
-                             Click(Forms.frmMain, "CloseProjectToolStripMenuItem_Click")
+                             UiThread.Raise(Forms.frmMain.CloseProjectToolStripMenuItem)
                              Assert.Equal({"", "Renledex Pipe", ""}, {.rtfView.Text, .Text, Forms.frmJobInformation.jobInfo.Designer})
                              Assert.All(commands, Sub(c) Assert.False(c.Enabled, c.Name))
                          End With
@@ -124,8 +125,9 @@ Public Class FileAndPrintTests
         Dim pdf = Printed(Sub()
                               gInputFile = Path.Combine(UiThread.Home, "job.pip")
                               Forms.frmMain.rtfView.Text = String.Join(vbCrLf, report)
-                              previewPages = Dialogs(Sub() Click(Forms.frmMain, "PrintPreviewMenuItem_Click"))
-                              Dialogs(Sub() Click(Forms.frmMain, "PrintMenuItem_Click"))
+                              Forms.frmMain.PrintMenuItem.Enabled = True : Forms.frmMain.PrintPreviewMenuItem.Enabled = True ' as a report turns them on
+                              previewPages = Dialogs(Sub() UiThread.Raise(Forms.frmMain.PrintPreviewMenuItem))
+                              Dialogs(Sub() UiThread.Raise(Forms.frmMain.PrintMenuItem))
                               Assert.Equal(4, Forms.frmMain.m_iPagePrinting)
                           End Sub)
         Assert.Equal(3, pdf.Pages.Length)
@@ -151,7 +153,7 @@ Public Class FileAndPrintTests
         File.WriteAllLines(outFile, {"1"}.Concat(Enumerable.Range(1, 70).Select(Function(n) "L" & n)).Concat({"1", "M1", "M2"}))
         Dim pdf = Printed(Sub()
                               Using viewer As New frmPrint With {.FileToPrint = outFile}
-                                  Click(viewer, "cmdPrint_Click")
+                                  UiThread.Raise(viewer.cmdPrint)
                               End Using
                           End Sub)
         Dim pages = pdf.Pages.Select(AddressOf Body).ToArray()
@@ -189,7 +191,7 @@ Public Class FileAndPrintTests
                              Assert.False(File.Exists(UiThread.DataFolder & "\tmp.pip"))
                              Dim fill20 = .rtfView.Text
                              Assert.NotEqual(fill10, fill20)
-                             Click(Forms.frmMain, "CloseProjectToolStripMenuItem_Click")
+                             UiThread.Raise(Forms.frmMain.CloseProjectToolStripMenuItem)
                              Forms.frmInput2a.txtHEF.Text = "30"
                              Choose("OpenToolStripMenuItem_Click", saved)
                              Assert.Equal(fill20, .rtfView.Text)
@@ -223,11 +225,11 @@ Public Class FileAndPrintTests
                          Dim pip = Project("recent.pip")
                          Choose("OpenToolStripMenuItem_Click", pip)
                          Dim report = Forms.frmMain.rtfView.Text
-                         Click(Forms.frmMain, "CloseProjectToolStripMenuItem_Click")
+                         UiThread.Raise(Forms.frmMain.CloseProjectToolStripMenuItem)
                          Forms.frmMain.mnuRecentFiles.DropDownItems.OfType(Of ToolStripMenuItem)().First(Function(i) pip.Equals(i.Tag)).PerformClick()
                          Assert.Equal({pip, report}, {Forms.frmMain.FileName, Forms.frmMain.rtfView.Text})
 
-                         GetType(frmMain).GetMethod("frmMain_FormClosing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Forms.frmMain, {Nothing, New FormClosingEventArgs(CloseReason.UserClosing, False)})
+                         UiThread.Raise(Forms.frmMain, "FormClosing", New FormClosingEventArgs(CloseReason.UserClosing, False))
                          Using nextStart As New frmMain
                              For Each member In {"GetMRUFileList", "UpdateMRU"}
                                  GetType(frmMain).GetMethod(member, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(nextStart, Nothing)

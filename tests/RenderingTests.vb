@@ -16,9 +16,10 @@ Public Class RenderingTests
     Public Sub AReportBuildsThePipeModelAndCloseProjectClearsIt()
         UiThread.StartBehindCheck()
         UiThread.Run(Sub()
-                         ' 48 in. bore, 5 in. wall, double circular cage with 1 in. covers.
+                         ' A direct design is open, as after File>New: 48 in. bore, 5 in. wall, double circular cage with 1 in. covers.
+                         Forms.frmMain.m_bDirectDesignOpen = True
                          DirectDesignTests.FillCircular("10")
-                         DirectDesignTests.Press(Forms.frmInput1a, "cmdNextPage_Click")
+                         DirectDesignTests.Press(Forms.frmInput1a.cmdNextPage)
                          Dim shell As Solid = Model().OfType(Of Solid)().First()
                          Assert.Equal(24, CType(shell.Profile, Arc).Radius)
                          Assert.Equal(29, CType(shell.Rail, LinearPath).Vertices(1).X)
@@ -27,14 +28,14 @@ Public Class RenderingTests
 
                          ' 14 x 23 in. elliptical pipe, 2.75 in. wall, the same cage.
                          DirectDesignTests.FillElliptical()
-                         DirectDesignTests.Press(Forms.frmInput2b, "cmdPrevious_Click")
+                         DirectDesignTests.Press(Forms.frmInput2b.cmdOk)
                          Assert.Empty(Model().OfType(Of Solid)())
                          Dim wall As Mesh = Model().OfType(Of Mesh)().First()
                          Dim outline As Ellipse = CType(CType(wall.Profile, CompositeCurve).CurveList(0), Ellipse), bore As Ellipse = CType(wall.Holes(0), Ellipse)
                          Assert.Equal({11.5, 7, 8.75, 4.25}, {outline.RadiusX, outline.RadiusY, bore.RadiusX, bore.RadiusY})
                          Assert.Equal({"Blue 9.75 x10", "Green 10.5 x10"}, Rings())
 
-                         DirectDesignTests.Press(Forms.frmMain, "CloseProjectToolStripMenuItem_Click")
+                         DirectDesignTests.Press(Forms.frmMain.CloseProjectToolStripMenuItem)
                          Assert.Empty(Model())
                      End Sub)
     End Sub

@@ -52,6 +52,15 @@ Public Module UiThread
     End Sub
 
     ''' <summary>
+    ''' Raises an event of a control or menu item (Click unless named) as the user's action does,
+    ''' so that the Handles or AddHandler that joins it to the program runs.
+    ''' </summary>
+    Public Sub Raise(ByVal target As Object, Optional ByVal name As String = "Click", Optional ByVal args As EventArgs = Nothing)
+        If args Is Nothing Then args = EventArgs.Empty
+        target.GetType().GetMethod("On" & name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(target, {args})
+    End Sub
+
+    ''' <summary>
     ''' Runs body while answering every message box that opens with the given button, and returns
     ''' the texts of the boxes answered.
     ''' </summary>

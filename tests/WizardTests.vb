@@ -15,7 +15,7 @@ Public Class WizardTests
     ''' returns. Mono leaves the forms that a hidden modal dialog disabled as they are; a desktop
     ''' enables them again, and so does the walk. Returns the messages.
     ''' </summary>
-    Private Shared Function Walk(ByVal start As String, ByVal ParamArray plays() As (t As Type, act As Action)) As List(Of String)
+    Private Shared Function Walk(ByVal start As ToolStripItem, ByVal ParamArray plays() As (t As Type, act As Action)) As List(Of String)
         Dim queue As New Queue(Of (t As Type, act As Action))(plays)
         Dim failure As Exception = Nothing
         Dim clock = Diagnostics.Stopwatch.StartNew()
@@ -47,17 +47,13 @@ Public Class WizardTests
                             End If
                         End Sub
                     timer.Start()
-                    Handler(Forms.frmMain, start)
+                    UiThread.Raise(start)
                 End Using
             End Sub)
         If failure IsNot Nothing Then Throw New Exception("Step failed", failure)
         Assert.Empty(queue)
         Return texts
     End Function
-
-    Private Shared Sub Handler(ByVal target As Object, ByVal name As String, Optional ByVal args As EventArgs = Nothing)
-        target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(target, {target, If(args, EventArgs.Empty)})
-    End Sub
 
     ''' <summary>The fields of card n of tmp.pip, 10 columns each from column 21.</summary>
     Private Shared Function Card(ByVal n As Integer) As Double()
@@ -110,7 +106,7 @@ Public Class WizardTests
                                         End Sub))
         ' The pages hold the defaults that start loads into them.
         LoadDefaults()
-        Return Walk("NewToolStripMenuItem_Click", steps.ToArray())
+        Return Walk(Forms.frmMain.NewToolStripMenuItem, steps.ToArray())
     End Function
 
     ''' <summary>
@@ -127,7 +123,7 @@ Public Class WizardTests
         RetrieveDefaultData()
         Forms.frmInput2b.cboLLT.Text = "NONE"
         Forms.frmInput2a.cbDesign.SelectedIndex = CInt(DEFDATA(46))
-        Handler(Forms.frmInput2a, "cbDesign_SelectedIndexChanged")
+        UiThread.Raise(Forms.frmInput2a.cbDesign, "SelectedIndexChanged")
         Forms.frmMain.rtfView.Text = ""
         Forms.frmMain.m_bDirectDesignOpen = False
         Forms.frmMain.m_bThreeEdgeDesignOpen = False
@@ -187,7 +183,7 @@ Public Class WizardTests
                 Forms.frmLLP1.txtDAL.Text = "40"
                 Dim args As New ComponentModel.CancelEventArgs()
                 Assert.Equal({"The axle load for the double axle" & vbCrLf & "can NOT be greater than the axle for " & vbCrLf & "the single axle."},
-                             UiThread.Answering(DialogResult.OK, Sub() Handler(Forms.frmLLP1, "txtDAL_Validating", args)))
+                             UiThread.Answering(DialogResult.OK, Sub() UiThread.Raise(Forms.frmLLP1.txtDAL, "Validating", args)))
                 Assert.True(args.Cancel)
             End Sub)
     End Sub
@@ -200,7 +196,7 @@ Public Class WizardTests
                                 With Forms.frmLLP2
                                     Assert.True(.optRigid.Checked And .Opt1.Checked)
                                     .TRigid1.Text = "50" : .TRigid3.Text = "12" : .TRigid5.Text = "0.15" : .TRigid6.Text = "200" : .TRigid9.Text = "4000"
-                                    Handler(Forms.frmLLP2, "TRigid9_Leave")
+                                    UiThread.Raise(Forms.frmLLP2.TRigid9, "Leave")
                                     ' Ec = 57000 sqrt(4000); radius of stiffness (Ec 12^3 / (12 (1 - 0.15^2) 200))^0.25
                                     Assert.Equal({"3604997", "40.367", "0.000"}, {.TRigid4.Text, .TRigid7.Text, .TRigid8.Text})
                                     .cmdClose.PerformClick()
@@ -218,7 +214,7 @@ Public Class WizardTests
                 Dim twoLoads = Sub()
                                    Forms.frmLLP2.Opt2.Checked = True
                                    Forms.frmLLP2.TRigid2.Text = "5"
-                                   Handler(Forms.frmLLP2, "TRigid2_Leave")
+                                   UiThread.Raise(Forms.frmLLP2.TRigid2, "Leave")
                                    Assert.Equal("1.486", Forms.frmLLP2.TRigid8.Text)
                                End Sub
                 Dim flexible = Sub()
@@ -226,7 +222,7 @@ Public Class WizardTests
                                    Forms.frmLLP2.TFlexi1.Text = "50" : Forms.frmLLP2.TFlexi2.Text = "20" : Forms.frmLLP2.TFlexi3.Text = "20" : Forms.frmLLP2.TFlexi4.Text = "1.75"
                                End Sub
                 For Each pavement As Action In {twoLoads, flexible}
-                    Walk("LiveLoadsToolStripMenuItem_Click",
+                    Walk(Forms.frmMain.LiveLoadsToolStripMenuItem,
                          (GetType(frmInput2b), Sub()
                                                    Assert.True(Forms.frmInput2b.cmdOk.Visible)
                                                    Assert.Equal("AIRCRAFT OR OTHER", Forms.frmInput2b.cboLLT.Text)
@@ -257,7 +253,7 @@ Public Class WizardTests
                                     Forms.frm3EB.cmdCalc.PerformClick()
                                     Forms.frm3EB.cmdExit.PerformClick()
                                 End Sub
-                Dim shown = Walk("NewToolStripMenuItem_Click",
+                Dim shown = Walk(Forms.frmMain.NewToolStripMenuItem,
                                  (GetType(frmJobInformation), Sub() Forms.frmJobInformation.btnNext.PerformClick()),
                                  (GetType(frmProjectSettings), Sub()
                                                                    Forms.frmProjectSettings.opt3EB.Checked = True
@@ -290,9 +286,9 @@ Public Class WizardTests
         Restoring(
             Sub()
                 NewProject("Menu job", False, 0, "24", "NONE", Sub() Forms.frmInput2c.SetCageType(1))
-                Dim items As (start As String, page As Type, act As Action)() = {
-                    ("JobInformationToolStripMenuItem_Click", GetType(frmJobInformation), Edit(Forms.frmJobInformation.txtProject, "Menu job", "Menu job 2", Forms.frmJobInformation.btnOk)),
-                    ("ProjectSettingsToolStripMenuItem_Click", GetType(frmProjectSettings),
+                Dim items As (start As ToolStripItem, page As Type, act As Action)() = {
+                    (Forms.frmMain.JobInformationToolStripMenuItem, GetType(frmJobInformation), Edit(Forms.frmJobInformation.txtProject, "Menu job", "Menu job 2", Forms.frmJobInformation.btnOk)),
+                    (Forms.frmMain.ProjectSettingsToolStripMenuItem, GetType(frmProjectSettings),
                      Sub()
                          With Forms.frmProjectSettings
                              Assert.False(.grpProjectType.Enabled Or .btnNext.Visible)
@@ -302,9 +298,9 @@ Public Class WizardTests
                              .btnOk.PerformClick()
                          End With
                      End Sub),
-                    ("PipePropertiesToolStripMenuItem_Click", GetType(frmInput1a), Edit(Forms.frmInput1a.txtEThick, "3", "3.5", Forms.frmInput1a.cmdNextPage)),
-                    ("AnalysisOptionsToolStripMenuItem_Click", GetType(frmInput2a), Edit(Forms.frmInput2a.txtHEF, "3", "5", Forms.frmInput2a.cmdPrevious)),
-                    ("ReinforcementToolStripMenuItem_Click", GetType(frmInput2c),
+                    (Forms.frmMain.PipePropertiesToolStripMenuItem, GetType(frmInput1a), Edit(Forms.frmInput1a.txtEThick, "3", "3.5", Forms.frmInput1a.cmdNextPage)),
+                    (Forms.frmMain.AnalysisOptionsToolStripMenuItem, GetType(frmInput2a), Edit(Forms.frmInput2a.txtHEF, "3", "5", Forms.frmInput2a.cmdPrevious)),
+                    (Forms.frmMain.ReinforcementToolStripMenuItem, GetType(frmInput2c),
                      Sub()
                          Assert.False(Forms.frmInput2c.btnPrevious.Visible)
                          Assert.Equal(1, Forms.frmInput2c.GetCageType())
