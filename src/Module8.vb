@@ -333,10 +333,10 @@ Module Module8
 		DEFDATA(43) = String.Format("{0}, {1}, {2}, {3}", aLLTm_def(1), aLLTm_def(2), aLLTm_def(3), aLLTm_def(4))
 		DEFDATA(44) = String.Format("{0}, {1}, {2}, {3}", aIPTm_def(1), aIPTm_def(2), aIPTm_def(3), aIPTm_def(4))
 
-		DEFDATA(10) = String.Format("{0}, {1}, {2}", aFlexure_def(1), aFlexure_def(2), aFlexure_def(3))
-		DEFDATA(31) = String.Format("{0}, {1}, {2}", aDT_def(1), aDT_def(2), aDT_def(3))
-		DEFDATA(9) = String.Format("{0}, {1}, {2}", aRT_def(1), aRT_def(2), aRT_def(3))
-		DEFDATA(11) = String.Format("{0}, {1}, {2}", aLCWF_def(1), aLCWF_def(2), aLCWF_def(3))
+		DEFDATA(10) = String.Format("{0}, {1}, {2}, {3}", aFlexure_def(1), aFlexure_def(2), aFlexure_def(3), aFlexure_def(4))
+		DEFDATA(31) = String.Format("{0}, {1}, {2}, {3}", aDT_def(1), aDT_def(2), aDT_def(3), aDT_def(4))
+		DEFDATA(9) = String.Format("{0}, {1}, {2}, {3}", aRT_def(1), aRT_def(2), aRT_def(3), aRT_def(4))
+		DEFDATA(11) = String.Format("{0}, {1}, {2}, {3}", aLCWF_def(1), aLCWF_def(2), aLCWF_def(3), aLCWF_def(4))
 
 		DEFDATA(12) = frmDef1.txtRTPF.Text
 		DEFDATA(13) = frmDef1.txtSPF.Text

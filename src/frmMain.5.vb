@@ -82,7 +82,7 @@ Partial Public Class frmMain
         mnuRecentFiles.Visible = True
     End Sub
 
-    Private Sub mnuRecentFiles_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRecentFiles.Click
+    Private Sub mnuRecentFiles_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Open MRU in question
         OpenFile(CType(sender, ToolStripItem).Tag.ToString)
     End Sub
@@ -117,8 +117,6 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub OpenFile(ByVal Path As String)
-        unit = 1
-
         Cursor.Current = Cursors.WaitCursor
 
         Dim newSinglePanel As New frmInput2a()

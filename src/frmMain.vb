@@ -259,12 +259,11 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub tbJobInformation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbJobInformation.Click
+        eHow = "InputMenu"
         frmJobInformation.ShowDialog(Me)
     End Sub
 
     Private Sub JobInformationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JobInformationToolStripMenuItem.Click
-        ' The toolbar button in tbJobInformation_Click does not set eHow. Opening the dialog from
-        ' there keeps whatever value eHow last held.
         eHow = "InputMenu"
         frmJobInformation.Owner = Me
         frmJobInformation.StartPosition = FormStartPosition.CenterParent

@@ -238,4 +238,62 @@ Public Class FileAndPrintTests
                          End Using
                      End Sub)
     End Sub
+    <Fact>
+    Public Sub TheRecentFilesItemItselfOnlyOpensItsList()
+        UiThread.StartBehindCheck()
+        UiThread.Run(Sub()
+                         Choose("OpenToolStripMenuItem_Click", Project("listed.pip"))
+                         Dim report = Forms.frmMain.rtfView.Text
+                         UiThread.Raise(Forms.frmMain.mnuRecentFiles)
+                         Assert.Equal(report, Forms.frmMain.rtfView.Text)
+                     End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A file holds the values in the units on screen, so a project saved in metric, direct design
+    ''' or three-edge bearing, reopens in metric with the same report.
+    ''' </summary>
+    <Fact>
+    Public Sub AMetricProjectReopensInItsUnits()
+        UiThread.StartBehindCheck()
+        UiThread.Run(Sub()
+                         ' The program set to metric, as the Metric default units set it at start; a new direct design is open.
+                         unit = 2
+                         Forms.frmMain.m_bDirectDesignOpen = True
+                         Try
+                             Forms.frmInput1a.LoadMyDefaults()
+                             DirectDesignTests.FillCircular("3")
+                             Forms.frmInput1a.cbInner.Text = "1219" : Forms.frmInput1a.txtEThick.Text = "127"
+                             With Forms.frmInput2c
+                                 .txtCC1.Text = "25" : .txtCC2.Text = "25" : .txtRD1.Text = "6" : .txtRD2.Text = "6" : .txtMRS1.Text = "50" : .txtMRS2.Text = "50"
+                             End With
+                             DirectDesignTests.Press(Forms.frmInput1a.cmdNextPage)
+                             Dim report = Forms.frmMain.rtfView.Text
+                             Assert.Contains("UNITS: SI", report)
+                             Dim metric = UiThread.DataFolder & "\metric.pip"
+                             Choose("SaveAsToolStripMenuItem_Click", metric)
+                             UiThread.Raise(Forms.frmMain.CloseProjectToolStripMenuItem)
+                             Choose("OpenToolStripMenuItem_Click", metric)
+                             Assert.Equal(report, Forms.frmMain.rtfView.Text)
+
+                             Forms.frmMain.m_bThreeEdgeDesignOpen = False
+                             Using f As New frm3EB
+                                 f.Show()
+                                 f.optReqReinforcing.Checked = True
+                                 f.txtDL01.Text = "65" : f.txtDLU.Text = "96"
+                                 f.cmdCalc.PerformClick()
+                                 report = Forms.frmMain.rtfView.Text
+                                 f.Close()
+                             End Using
+                             Assert.Contains("SPECIFIED 0.254 MM D-LOAD", report)
+                             Dim threeEdge = UiThread.DataFolder & "\metric3eb.pip"
+                             Assert.True(Forms.frmMain.ThreeEdgeBearingCalc.SavePIPFile(threeEdge))
+                             Choose("OpenToolStripMenuItem_Click", threeEdge)
+                             Assert.Equal(report, Forms.frmMain.rtfView.Text)
+                         Finally
+                             unit = 1
+                             Forms.frmInput1a.LoadMyDefaults()
+                         End Try
+                     End Sub)
+    End Sub
 End Class

@@ -292,4 +292,19 @@ Public Class OptionsTests
             Assert.Contains("UserManualToolStripMenuItem_Click", caught.txtDetails.Text)
         End Sub)
     End Sub
+    <Fact>
+    Public Sub ASaveOfTheDefaultsKeepsTheFactorsOfLRFD8thEd()
+        Restoring(Sub()
+            Dim menu As ToolStripMenuItem = Forms.frmMain.MaterialAndLoadFactorsToolStripMenuItem
+            EditDefault(Of frmDef1)(menu, Function(f) f.txtSRYS, "65", "70", DialogResult.Yes)
+            ' Flexure, radial tension, crack width and diagonal tension: the fourth entry is LRFD 8th Ed.'s.
+            Assert.Equal({"1.00", "0.90", "0.90", "0.90"}, {10, 9, 11, 31}.Select(Function(i) DefLine("PDCU.DEF", i).Split(","c)(3).Trim()))
+            Restart()
+            OnShown(Of frmDef1)(Sub(f)
+                f.cbDesign.SelectedIndex = 3
+                Assert.Equal({"1.00", "0.90", "0.90", "0.90"}, {f.txtFlexure.Text, f.txtDiaTen.Text, f.txtRadTen.Text, f.txtLCWF.Text})
+                f.cmdMainMenu.PerformClick()
+            End Sub, Sub() menu.PerformClick())
+        End Sub)
+    End Sub
 End Class

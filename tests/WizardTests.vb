@@ -349,4 +349,19 @@ Public Class WizardTests
                 End With
             End Sub)
     End Sub
+    <Fact>
+    Public Sub TheToolbarsJobInformationHasOkAndKeepsTheProject()
+        Restoring(
+            Sub()
+                NewProject("Toolbar job", False, 0, "24", "NONE", Sub() Forms.frmInput2c.SetCageType(1))
+                Dim ok = Sub()
+                             Assert.True(Forms.frmJobInformation.btnOk.Visible And Not Forms.frmJobInformation.btnNext.Visible)
+                             Forms.frmJobInformation.btnOk.PerformClick()
+                         End Sub
+                Walk(Forms.frmMain.tbJobInformation, (GetType(frmJobInformation), ok))
+                Assert.True(Forms.frmMain.m_bDirectDesignOpen)
+                Assert.Contains("JOB: Toolbar job", Forms.frmMain.rtfView.Text)
+            End Sub)
+    End Sub
+
 End Class
