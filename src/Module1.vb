@@ -636,12 +636,13 @@ Module Module1
     ''' <summary>
     ''' Starts the report of the second pass on unit 8 (III is still 0 here): a page mark, "1" alone
     ''' on its line, which the viewer and the printer replace with the page title, then the program,
-    ''' the job title from the card file, the units and the report chosen (IDBG 1 to 4).
+    ''' the job's project as Job Information or the opened file last gave it, the units and the
+    ''' report chosen (IDBG 1 to 4).
     ''' </summary>
     Public Sub CreateOuptutHeader()
         PrintLine(8, "1")
         PrintLine(8, Space(5) & "RENLEDEX PIPE " & ver & "  " & verdate)
-        PrintLine(8, Space(5) & "JOB: " & Trim(Mid(gFirstInputLine, 1, 50)))
+        PrintLine(8, Space(5) & "JOB: " & Trim(Left(frmJobInformation.jobInfo.Project & "", 50)))
         PrintLine(8, Space(5) & "UNITS: " & conver(unit, 14) & Space(5) & "REPORT: " & GetToken("SUMMARY,TOTAL LOADS,APPLIED PRESSURES,COMPUTER GEOMETRY", IDBG, ","))
         PrintLine(8, Space(5) & RepString(71, "*"))
     End Sub

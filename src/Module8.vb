@@ -522,6 +522,11 @@ Module Module8
 			.txtRTPF.Text = DEFDATA(12)
 			.txtSPF.Text = DEFDATA(13)
 			.txtLA.Text = DEFDATA(16)
+			.txtSSIC_RLS.Text = DEFDATA(15) : .txtSSIC_ULS.Text = DEFDATA(15)
+			.txtBA.Text = DEFDATA(17) : .txtBAFPWR.Text = DEFDATA(33)
+			.txtBRW1_ULS.Text = DEFDATA(34) : .txtBRW1.Text = DEFDATA(34)
+			.txtBRW2_ULS.Text = DEFDATA(35) : .txtBRW2.Text = DEFDATA(35)
+			.txtLPC_ULS.Text = DEFDATA(18)
 		End With
 		With frmInput2b
 			.txtSoilD.Text = DEFDATA(14)

@@ -374,8 +374,8 @@ Module basCreateInputFile
             .txtAngle.Text = ELROT
             .SetCageType(IType)
 
-            ' Each case must fill the same boxes that the matching case in SetSaveVars reads,
-            ' including case 4 putting WIREE in txtMRS1. An IType outside 1 to 6 fills nothing.
+            ' Each case must fill the same boxes that the matching case in SetSaveVars reads, with
+            ' the spacings the run takes (Module1). An IType outside 1 to 6 fills nothing.
             Select Case Val(IType)
                 Case 1
                     .txtCC1.Text = CStr(TBI)
@@ -401,7 +401,7 @@ Module basCreateInputFile
                     .txtRD3.Text = DWIC
                     .txtRD4.Text = CStr(DWO)
                     .txtRD5.Text = DWOS
-                    .txtMRS1.Text = WIREE
+                    .txtMRS1.Text = WIREI
                     .txtMRS2.Text = WIREO
                 Case 5
                     .txtCC1.Text = CStr(TBI)
@@ -416,7 +416,7 @@ Module basCreateInputFile
                     .txtRD1.Text = CStr(DWI)
                     .txtRD2.Text = CStr(DWO)
                     .txtRD3.Text = DWE
-                    .txtMRS1.Text = WIREE
+                    .txtMRS1.Text = WIREI
                     .txtMRS2.Text = WIREO
 
             End Select
@@ -714,7 +714,7 @@ Module basCreateInputFile
                     DWIC = .txtRD3.Text
                     DWO = CDbl(.txtRD4.Text)
                     DWOS = .txtRD5.Text
-                    WIREE = .txtMRS1.Text
+                    WIREI = .txtMRS1.Text
                     WIREO = .txtMRS2.Text
                 Case 5
                     TBI = CDbl(.txtCC1.Text)
@@ -729,6 +729,7 @@ Module basCreateInputFile
                     DWI = CDbl(.txtRD1.Text)
                     DWO = CDbl(.txtRD2.Text)
                     DWE = .txtRD3.Text
+                    WIREI = .txtMRS1.Text
                     WIREE = .txtMRS1.Text
                     WIREO = .txtMRS2.Text
             End Select

@@ -59,8 +59,9 @@ Friend Class frmInput1a
 
 	Public Sub LoadMyDefaults()
 
-        ' optCircular starts out checked in the designer, so its CheckedChanged never fires on its
-        ' own. The handler is called directly to fill cbInner before an index is chosen.
+        ' An optCircular that is already checked (as the designer leaves it) raises no
+        ' CheckedChanged, so the handler is called directly to fill cbInner before an index is chosen.
+        optCircular.Checked = True
         optCircular_CheckedChanged(optCircular, New System.EventArgs())
 
         optSIDD.Checked = True
@@ -831,7 +832,7 @@ Friend Class frmInput1a
 	Private Sub txtEThick_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtEThick.Validating
 		Dim Cancel As Boolean = eventArgs.Cancel
         ' Cancel is passed back unchanged, so leaving the thickness box is never blocked. The
-        ' thickness defaults on frmInput2c are refreshed each time.
+        ' blank cage boxes on frmInput2c get their defaults each time.
         frmInput2c.LoadTHICKNESSDefaults()
 		eventArgs.Cancel = Cancel
 	End Sub

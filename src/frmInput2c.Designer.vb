@@ -64,7 +64,7 @@ Partial Class frmInput2c
         Me.lblAngle.Location = New System.Drawing.Point(12, 47)
         Me.lblAngle.Name = "lblAngle"
         Me.lblAngle.Size = New System.Drawing.Size(200, 18)
-        Me.lblAngle.Text = "Elliptical cage rotation:"
+        Me.lblAngle.Text = "Elliptical cage misorientation:"
         '
         'txtAngle
         '

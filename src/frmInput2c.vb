@@ -16,7 +16,7 @@ Friend Class frmInput2c
         "Inside cover:22|Outside cover:23|Elliptical cage diameter:24|||||Elliptical cage spacing:26|",
         "Inside cover:22|Outside cover:23|Inside cage diameter:24|Inside mat diameter at invert:36|Inside mat diameter at crown:36|Outside cage diameter:25|Outside mat diameter at springline:37|Inside cage spacing:26|Outside cage spacing:27",
         "Inside cover:22|Elliptical cage outside cover:23|Circular cage diameter:24|Elliptical cage diameter:25||||Circular cage spacing:26|Elliptical cage spacing:27",
-        "Inside cover:22|Outside cover:23|Inside cage diameter:24|Outside cage diameter:25|Elliptical cage diameter:25|||Elliptical cage spacing:26|Outside cage spacing:27"}
+        "Inside cover:22|Outside cover:23|Inside cage diameter:24|Outside cage diameter:25|Elliptical cage diameter:25|||Inside and elliptical cage spacing:26|Outside cage spacing:27"}
 
     Private Function CageBoxes() As TextBox()
         Return {txtCC1, txtCC2, txtRD1, txtRD2, txtRD3, txtRD4, txtRD5, txtMRS1, txtMRS2}
@@ -49,7 +49,7 @@ Friend Class frmInput2c
             CageLabels(i).Enabled = bUsed
             CageBoxes(i).Enabled = bUsed
         Next
-        lblAngle.Text = "Elliptical cage rotation (deg)"
+        lblAngle.Text = "Elliptical cage misorientation (deg)"
         txtAngle.Enabled = (InStr("356", CStr(GetCageType())) > 0)
         lblAngle.Enabled = txtAngle.Enabled
     End Sub
@@ -57,9 +57,9 @@ Friend Class frmInput2c
     ''' <summary>
     ''' Fills the boxes the cage type uses with the reinforcing defaults (frmDef3), in the units
     ''' of the defaults file loaded. With no type chosen yet, the double circular cage is taken.
-    ''' bOnlyBlank keeps what the boxes already hold.
+    ''' bOnlyBlank keeps what the boxes already hold; a new project passes False.
     ''' </summary>
-    Public Sub LoadTHICKNESSDefaults(Optional ByVal bOnlyBlank As Boolean = False)
+    Public Sub LoadTHICKNESSDefaults(Optional ByVal bOnlyBlank As Boolean = True)
         If GetCageType() = 0 Then SetCageType(1)
         Dim entries() As String = Split(CageLayout(GetCageType() - 1), "|")
         For i As Integer = 0 To 8
@@ -72,7 +72,7 @@ Friend Class frmInput2c
     Private Sub cboCageType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCageType.SelectedIndexChanged
         If cboCageType.SelectedIndex = -1 Then Exit Sub
         SetFormVals()
-        LoadTHICKNESSDefaults(True)
+        LoadTHICKNESSDefaults()
     End Sub
 
     Private Sub frmInput2c_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -41,9 +41,14 @@ Friend Class frmProjectSettings
         My.Settings.Agency = cmbAgency.Text
         frmMain.m_bThreeEdgeDesignOpen = False
         If optDirectDesign.Checked Then
-            ' The pipe page starts from its defaults once per new project; coming back to this
-            ' step keeps what was entered there.
-            If Not frmMain.m_bDirectDesignOpen Then frmInput1a.LoadMyDefaults()
+            ' The pages start from the defaults as they stand once per new project; coming back
+            ' to this step keeps what was entered there.
+            If Not frmMain.m_bDirectDesignOpen Then
+                LoadDefaults()
+                frmInput1a.LoadMyDefaults()
+                frmInput2c.SetCageType(0)
+                frmInput2c.LoadTHICKNESSDefaults(False)
+            End If
             frmMain.m_bDirectDesignOpen = True
             frmMain.tslCalcType.Text = "Direct Design"
             frmInput1a.ShowDialog(frmMain)

@@ -198,6 +198,30 @@ Public Class DirectDesignTests
                      End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Each cage type prints, in its spacing column, the spacing typed in each box it shows: the one
+    ''' the run takes for that cage (Module1), not one an earlier type left behind.
+    ''' </summary>
+    <Fact>
+    Public Sub EachCageTypeReportsTheSpacingsTypedInItsBoxes()
+        UiThread.StartBehindCheck()
+        UiThread.Run(Sub()
+                         For cage As Integer = 1 To 6
+                             ' The elliptical cages in the elliptical pipe, the circular ones in a circular pipe.
+                             If {3, 5, 6}.Contains(cage) Then FillElliptical() Else FillCircular("10")
+                             With Forms.frmInput2c
+                                 .SetCageType(cage)
+                                 .txtAngle.Text = "0"
+                                 .txtMRS1.Text = cage & ".25" : .txtMRS2.Text = cage & ".5"
+                                 Press(.cmdOK)
+                                 Dim typed = {.txtMRS1, .txtMRS2}.Where(Function(b) b.Enabled).Select(Function(b) Val(b.Text))
+                                 Dim printed = Text.RegularExpressions.Regex.Matches(Report(), "REINFORCING +-?[0-9.]+ +([0-9.]+) +[0-9.]+").Cast(Of Text.RegularExpressions.Match)().Select(Function(m) Val(m.Groups(1).Value))
+                                 Assert.Equal(typed.OrderBy(Function(v) v), printed.Distinct().OrderBy(Function(v) v))
+                             End With
+                         Next
+                     End Sub)
+    End Sub
+
     <Fact>
     Public Sub TheStirrupDialogOpensOnlyWhenTheRunLeavesStirrupSections()
         UiThread.StartBehindCheck()

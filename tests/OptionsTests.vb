@@ -51,7 +51,7 @@ Public Class OptionsTests
     End Sub
 
     ''' <summary>Opens a defaults page from its menu item, checks and sets one box, and answers its Save prompt.</summary>
-    Private Shared Function EditDefault(Of T As Form)(ByVal item As ToolStripItem, ByVal box As Func(Of T, TextBox), ByVal was As String, ByVal value As String, ByVal answer As DialogResult) As List(Of String)
+    Friend Shared Function EditDefault(Of T As Form)(ByVal item As ToolStripItem, ByVal box As Func(Of T, TextBox), ByVal was As String, ByVal value As String, ByVal answer As DialogResult) As List(Of String)
         Return UiThread.Answering(answer, Sub() OnShown(Of T)(Sub(f)
             Assert.Equal(was, box(f).Text)
             box(f).Text = value

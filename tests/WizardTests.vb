@@ -104,8 +104,6 @@ Public Class WizardTests
                                             cage()
                                             Forms.frmInput2c.cmdOK.PerformClick()
                                         End Sub))
-        ' The pages hold the defaults that start loads into them.
-        LoadDefaults()
         Return Walk(Forms.frmMain.NewToolStripMenuItem, steps.ToArray())
     End Function
 
@@ -343,12 +341,78 @@ Public Class WizardTests
                     Next
                     ' frmDef3's defaults go where the type uses them: type 4's mats take the welded wire areas.
                     .SetCageType(4)
-                    .LoadTHICKNESSDefaults()
+                    .LoadTHICKNESSDefaults(False)
                     Assert.Equal({"1", "1", "0.080", "0.000", "0.000", "0.080", "0.000", "4.000", "4.000"}, boxes.Select(Function(b) b.Text))
                     Assert.Equal("Inside mat diameter at invert (in.)", .lblRD2.Text)
                 End With
             End Sub)
     End Sub
+    ''' <summary>File>New to a report, pipe being the pipe page's step; the other steps keep what their pages hold.</summary>
+    Private Shared Function NewDirectDesign(ByVal pipe As Action) As List(Of String)
+        Return Walk(Forms.frmMain.NewToolStripMenuItem,
+                    (GetType(frmJobInformation), Sub() Forms.frmJobInformation.btnNext.PerformClick()),
+                    (GetType(frmProjectSettings), Sub()
+                                                      Forms.frmProjectSettings.optDirectDesign.Checked = True
+                                                      Forms.frmProjectSettings.btnNext.PerformClick()
+                                                  End Sub),
+                    (GetType(frmInput1a), pipe),
+                    (GetType(frmInput2a), Sub()
+                                              Forms.frmInput2a.txtHEF.Text = "10" : Forms.frmInput2a.txtDF_RLS.Text = "10"
+                                              Forms.frmInput2a.btnNext.PerformClick()
+                                          End Sub),
+                    (GetType(frmInput2b), Sub() Forms.frmInput2b.btnNext.PerformClick()),
+                    (GetType(frmInput2c), Sub() Forms.frmInput2c.cmdOK.PerformClick()))
+    End Function
+
+    ''' <summary>
+    ''' Every new project starts from the defaults as they stand: an elliptical pipe under the radial
+    ''' load system gets the load-data defaults, and the project after it is circular again and takes
+    ''' a default saved on the defaults pages in between.
+    ''' </summary>
+    <Fact>
+    Public Sub ANewProjectStartsFromTheDefaultsAsTheyStand()
+        Restoring(
+            Sub()
+                Dim def = UiThread.DataFolder.Replace("\", "/") & "/PDCU.DEF", kept = File.ReadAllBytes(def)
+                Try
+                    NewDirectDesign(Sub()
+                                        Forms.frmInput1a.OptEllip.Checked = True
+                                        Forms.frmInput1a.cbRise.SelectedIndex = -1
+                                        Forms.frmInput1a.cbRise.SelectedIndex = 0
+                                        Forms.frmInput1a.btnNext.PerformClick()
+                                    End Sub)
+                    Dim report = Forms.frmMain.rtfView.Text
+                    Assert.Matches("LOAD SYSTEM +RADIAL LOAD SYSTEM", report)
+                    Assert.Matches("SOIL-STRUCTURE INTERACTION FACTOR +1.20", report)
+                    Assert.Matches("BEDDING ANGLE, DEGREES +60", report)
+                    Assert.DoesNotContain("NOT POSSIBLE", report)
+
+                    OptionsTests.EditDefault(Of frmDef1)(Forms.frmMain.MaterialAndLoadFactorsToolStripMenuItem, Function(f) f.txtDCS, "5.000", "6", DialogResult.Yes)
+                    NewDirectDesign(Sub()
+                                        With Forms.frmInput1a
+                                            Assert.True(.optCircular.Checked And .optSIDD.Checked And .cbInner.Enabled)
+                                            .btnNext.PerformClick()
+                                        End With
+                                    End Sub)
+                    Assert.Matches("CONCRETE - SPECIFIED COMPRESSIVE STRENGTH, KSI +6.0", Forms.frmMain.rtfView.Text)
+                Finally
+                    File.WriteAllBytes(def, kept)
+                    LoadDefFrms()
+                    LoadDefaults()
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub JobInformationOkPutsTheNewNameInTheReport()
+        Restoring(
+            Sub()
+                NewProject("Old name", False, 0, "24", "NONE", Sub() Forms.frmInput2c.SetCageType(1))
+                Walk(Forms.frmMain.JobInformationToolStripMenuItem, (GetType(frmJobInformation), Edit(Forms.frmJobInformation.txtProject, "Old name", "New name", Forms.frmJobInformation.btnOk)))
+                Assert.Contains("JOB: New name", Forms.frmMain.rtfView.Text)
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub TheToolbarsJobInformationHasOkAndKeepsTheProject()
         Restoring(
@@ -364,4 +428,22 @@ Public Class WizardTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub LeavingTheWallBoxKeepsTheCageValues()
+        Restoring(
+            Sub()
+                Dim cage = Sub()
+                               Forms.frmInput2c.SetCageType(1)
+                               Forms.frmInput2c.txtCC1.Text = "1.45" : Forms.frmInput2c.txtRD1.Text = ".29" : Forms.frmInput2c.txtMRS1.Text = "5.5"
+                           End Sub
+                NewProject("Wall", False, 0, "48", "NONE", cage)
+                Dim leave = Sub()
+                                UiThread.Raise(Forms.frmInput1a.txtEThick, "Validating", New ComponentModel.CancelEventArgs())
+                                Forms.frmInput1a.cmdNextPage.PerformClick()
+                            End Sub
+                Walk(Forms.frmMain.PipePropertiesToolStripMenuItem, (GetType(frmInput1a), leave))
+                Assert.Equal({"1.45", ".29", "5.5"}, {Forms.frmInput2c.txtCC1.Text, Forms.frmInput2c.txtRD1.Text, Forms.frmInput2c.txtMRS1.Text})
+                Assert.Matches("INSIDE CONCRETE COVER OVER REINFORCING, IN. +1.45", Forms.frmMain.rtfView.Text)
+            End Sub)
+    End Sub
 End Class
