@@ -47,10 +47,14 @@ Public Class DirectDesignTests
         End With
     End Sub
 
-    ''' <summary>A 48 in. circular pipe, 5 in. wall, SIDD type 1 installation under the given fill.</summary>
+    ''' <summary>
+    ''' A 48 in. circular pipe, 5 in. wall, SIDD type 1 installation under the given fill. The pipe
+    ''' page starts as a new project starts it, its diameter list in the units the program is set to.
+    ''' </summary>
     Friend Shared Sub FillCircular(ByVal fill As String)
         FillCage()
         With Forms.frmInput1a
+            .LoadMyDefaults()
             .optCircular.Checked = True
             .cbInner.Text = "48"
             .txtEThick.Text = "5"

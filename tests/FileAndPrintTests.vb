@@ -261,7 +261,6 @@ Public Class FileAndPrintTests
                          unit = 2
                          Forms.frmMain.m_bDirectDesignOpen = True
                          Try
-                             Forms.frmInput1a.LoadMyDefaults()
                              DirectDesignTests.FillCircular("3")
                              Forms.frmInput1a.cbInner.Text = "1219" : Forms.frmInput1a.txtEThick.Text = "127"
                              With Forms.frmInput2c
@@ -292,7 +291,6 @@ Public Class FileAndPrintTests
                              Assert.Equal(report, Forms.frmMain.rtfView.Text)
                          Finally
                              unit = 1
-                             Forms.frmInput1a.LoadMyDefaults()
                          End Try
                      End Sub)
     End Sub
