@@ -50,7 +50,9 @@ Module Module1
                 pType = Savepypeboyancy
                 ' Geometry is rerun with the restored system so Stiffness and the later steps do
                 ' not use the SYST 3 geometry. Heger dead loads are recomputed for the same
-                ' reason.
+                ' reason. Beta and BetaS are put back in degrees first, as EQUAL sets them.
+                Beta = BDATA(7)
+                BetaS = BDATA(32)
                 Geometry()
                 If SYST = 4 Then DeadLoads_Heger()
             End If

@@ -610,9 +610,9 @@ Module basCreateInputFile
                     '#### is disabled? Does it hold its value?
                     ComputeDistributionFactor = False
                 End If
-                ' LLDF was already taken from this box above, so this only changes what the screen
-                ' shows. The stored LLDF keeps the user's text.
-                .txtLLDF.Text = CStr(DistributionFactor)
+                ' Only a factor computed from the diameter is shown here; the run does not read the
+                ' box then. A factor of the user or the design code stays in the box for the next OK.
+                If ComputeDistributionFactor Then .txtLLDF.Text = CStr(DistributionFactor)
             End With
         Else
             ' Without a highway load these are reset to "0". DOT "0" loads back as combo index 0.

@@ -33,7 +33,7 @@ Public Class DirectDesignTests
     End Function
 
     ''' <summary>The report line that holds label.</summary>
-    Private Shared Function LineOf(ByVal label As String) As String
+    Friend Shared Function LineOf(ByVal label As String) As String
         Return Report().Split({vbCrLf, vbLf}, StringSplitOptions.None).First(Function(l) l.Contains(label)).Trim()
     End Function
 
@@ -124,6 +124,16 @@ Public Class DirectDesignTests
                          Assert.EndsWith(" 270", LineOf("LOAD ANGLE, DEGREES"))
                          Assert.EndsWith(" 14.00", LineOf("DEPTH OF FLUID"))
                          Assert.Matches("INVERT- INSIDE REINFORCING +[0-9.]+ +2\.000 +\.[0-9]+", Report())
+
+                         ' LRFD 8th Ed. runs Geometry once more after the live loads; the angles stay as typed.
+                         Forms.frmInput2a.cbDesign.SelectedIndex = 3
+                         Try
+                             Press(Forms.frmInput2b.cmdOk)
+                             Assert.EndsWith(" 90", LineOf("BEDDING ANGLE, DEGREES"))
+                             Assert.EndsWith(" 270", LineOf("LOAD ANGLE, DEGREES"))
+                         Finally
+                             Forms.frmInput2a.cbDesign.SelectedIndex = CInt(DEFDATA(46))
+                         End Try
                      End Sub)
     End Sub
 

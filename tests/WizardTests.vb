@@ -120,6 +120,7 @@ Public Class WizardTests
         Settings.Agency = "None"
         RetrieveDefaultData()
         Forms.frmInput2b.cboLLT.Text = "NONE"
+        Forms.frmLLP1.txtLLDF.Text = ""
         Forms.frmInput2a.cbDesign.SelectedIndex = CInt(DEFDATA(46))
         UiThread.Raise(Forms.frmInput2a.cbDesign, "SelectedIndexChanged")
         Forms.frmMain.rtfView.Text = ""
@@ -444,6 +445,23 @@ Public Class WizardTests
                 Walk(Forms.frmMain.PipePropertiesToolStripMenuItem, (GetType(frmInput1a), leave))
                 Assert.Equal({"1.45", ".29", "5.5"}, {Forms.frmInput2c.txtCC1.Text, Forms.frmInput2c.txtRD1.Text, Forms.frmInput2c.txtMRS1.Text})
                 Assert.Matches("INSIDE CONCRETE COVER OVER REINFORCING, IN. +1.45", Forms.frmMain.rtfView.Text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OkWithNothingChangedKeepsTheUsersDistributionFactor()
+        Restoring(
+            Sub()
+                Dim factor = Sub()
+                                 Forms.frmLLP1.rbtnUserInputDistFactor.Checked = True
+                                 Forms.frmLLP1.txtLLDF.Text = "1.5"
+                                 Forms.frmLLP1.cmdClose.PerformClick()
+                             End Sub
+                NewProject("Factor", False, 0, "66", "HIGHWAY", Sub() Forms.frmInput2c.SetCageType(1), (GetType(frmLLP1), factor))
+                Dim invert As String = DirectDesignTests.LineOf("INVERT- INSIDE REINFORCING")
+                Walk(Forms.frmMain.PipePropertiesToolStripMenuItem, (GetType(frmInput1a), Sub() Forms.frmInput1a.cmdNextPage.PerformClick()))
+                Assert.Equal(invert, DirectDesignTests.LineOf("INVERT- INSIDE REINFORCING"))
+                Assert.Equal(1.5, Card(21)(5))
             End Sub)
     End Sub
 End Class
