@@ -352,17 +352,17 @@ Module LiveLoad
                 PressF16 = 2 * LL1 * K2 / (LengthF * LenF16)
                 PressF26 = 3 * LL1 * K3 / (LengthF * LenF26)
                 PressF36 = 4 * LL1 * K4 / (LengthF * LenF36)
-                If LenF16 < DiamOut Then
+                If LenF16 > DiamOut Then
                     EffF16 = DiamOut
                 Else
                     EffF16 = LenF16
                 End If
-                If LenF26 < DiamOut Then
+                If LenF26 > DiamOut Then
                     EffF26 = DiamOut
                 Else
                     EffF26 = LenF26
                 End If
-                If LenF36 < DiamOut Then
+                If LenF36 > DiamOut Then
                     EffF36 = DiamOut
                 Else
                     EffF36 = LenF36
@@ -396,9 +396,9 @@ Module LiveLoad
             Else
                 SpanR = 4 + LW1 + DistributionFactor * FillDepth + 1.3125 * DiamIn
             End If
-            ' WidthF holds the value left by the front group, which in the four-foot case is the
-            ' LW2-based width set above. This test and the selection further down use that value.
-            If WidthF <= 4 Then
+            ' LengthF still holds the LW1-based width the front group tested, so this test and the
+            ' selection further down pick the same case as the front.
+            If LengthF <= 4 Then
                 AxleR = LL2
                 WidthF = LW2 + DistributionFactor * FillDepth
                 PressR = AxleR * K1 / (LengthR * WidthF)
@@ -410,7 +410,7 @@ Module LiveLoad
                 LoadR1 = PressR * DiamEffR * LengthR / SpanR
                 AL1R = DiamEffR
                 PLR = AxleR
-            ElseIf WidthF > 4 And WidthF <= 6 Then
+            ElseIf LengthF > 4 And LengthF <= 6 Then
                 AxleR = 2 * LL2
                 LenR4 = 4 + WidthF
                 PressR = AxleR * K2 / (LengthR * LenR4)
@@ -464,7 +464,7 @@ Module LiveLoad
             AL2R = SpanR
             XZRR = 24 + LW2 * 12 / 2
 
-            If WidthF <= 4 Then
+            If LengthF <= 4 Then
                 GLL = LoadF1
                 AL1 = AL1F * 12
                 AL2 = AL2F
@@ -477,7 +477,7 @@ Module LiveLoad
                     PL = PLR
                     XZR = XZRR
                 End If
-            ElseIf WidthF > 4 And WidthF <= 6 Then
+            ElseIf LengthF > 4 And LengthF <= 6 Then
                 GLL = LoadF2
                 AL1 = AL1F * 12
                 AL2 = AL2F
@@ -618,7 +618,7 @@ Module LiveLoad
             WL1 = LW11 * ALF
             If LW11 > DiamOut Then WL1 = DiamOut * ALF
             If LW11 > SpanOut Then AL1b = SpanOut * 12 Else AL1b = LW11 * 12
-            AL2b = WL2
+            AL2b = WL2 * 12
             ''''' set up tandem loading
             PL = LL2 * 2
             LW6 = WL2 + 6
@@ -646,7 +646,7 @@ Module LiveLoad
                 AL1 = AL1a
                 AL2 = AL2a
             ElseIf WL = WL1 Then
-                PL = PL * 2
+                PL = LL1 * 2
                 AL1 = AL1b
                 AL2 = AL2b
             ElseIf WL = BB Then
@@ -763,7 +763,7 @@ Module LiveLoad
                 AL2 = LW15 * 12
             ElseIf GDes = G3 Then
                 PL = 2 * LL2
-                AL1 = Math.Min(LW11 + 4, DiamOut) * 12
+                AL1 = Math.Min(LW10 + 4, DiamOut) * 12
                 AL2 = LW17 * 12
             ElseIf GDes = G4 Then
                 PL = LL1
@@ -811,7 +811,7 @@ Module LiveLoad
                 AL2 = LW17 * 12
             ElseIf GDes = G15 Then
                 PL = 8 * LL2
-                AL1 = Math.Min(LW13, DiamOut) * 12
+                AL1 = Math.Min(LW14, DiamOut) * 12
                 AL2 = LW17 * 12
             End If
 
@@ -932,7 +932,7 @@ Module LiveLoad
 
         If Val(basCreateInputFile.DOT) = 0 Then
             ' DOT Design Code
-            P1 = 0.05 * LL1 * ImpactFactor * a(0) / (LW10 * LW15)
+            P1 = 0.5 * LL1 * ImpactFactor * a(0) / (LW10 * LW15)
             P2 = LL1 * ImpactFactor * a(0) / (LW11 * LW15)
             P3 = 2 * LL1 * ImpactFactor * a(0) / (LW11 * LW16)
             P4 = LL2 * ImpactFactor * a(0) / (LW10 * LW17)
@@ -1066,7 +1066,7 @@ Module LiveLoad
             ElseIf GDes = G5 Then
                 PL = LL1 * 2
                 AL1 = LW11
-                AL2 = LW18
+                AL2 = LW19
             ElseIf GDes = G6 Then
                 PL = LL2 * 2
                 AL1 = LW11
@@ -1214,10 +1214,10 @@ Module LiveLoad
                 End While
             End Using
 
-            ' This finds the pair of table depths strictly around FV1. The checks after it pin FV1
-            ' to the end value when it lies outside the table, with no extrapolation.
+            ' This finds the pair of table depths around FV1, or the pair it ends. The checks after
+            ' it pin FV1 to the end value when it lies outside the table, with no extrapolation.
             For I = 1 To UBound(XS) - 1
-                If FV1 > XS(I) And FV1 < XS(I + 1) Then
+                If FV1 >= XS(I) And FV1 <= XS(I + 1) Then
                     FV2A = XS(I)
                     FV1A = XS(I + 1)
                     Exit For
@@ -1294,7 +1294,7 @@ Module LiveLoad
                 End While
             End Using
             For I = 1 To UBound(XS) - 1 ' find lowest & highest Depth from file
-                If FV1 > XS(I) And FV1 < XS(I + 1) Then
+                If FV1 >= XS(I) And FV1 <= XS(I + 1) Then
                     FV2A = XS(I)
                     FV1A = XS(I + 1)
                     Exit For
