@@ -133,10 +133,10 @@ Module Module5
             ' ELROT in radians is converted to degrees and divided by the 5° station spacing,
             ' since 37 stations span 0° to 180°.
             ANG = (ELROT) * 180.0 / (Math.PI * 5.0)
-            ' Assigning a Double to an Integer rounds to the nearest whole number, ties to even,
-            ' so JDELO is the nearest whole-station shift and ANG - JDELO lies between -0.5 and
-            ' 0.5. Example: ELROT = 0.1745 rad gives ANG = 2.0 and a shift of 2 stations.
-            JDELO = ANG
+            ' Int takes the whole part toward minus infinity, so JDELO is the whole-station shift
+            ' and ANG - JDELO lies between 0 and 1. Example: ELROT = 0.1745 rad gives ANG just
+            ' under 2.0, a shift of 1 station plus a fraction near 1.
+            JDELO = Int(ANG)
         Next i
 
         ' Rotated depths go to DELO1 so every interpolation reads the unrotated DELO; writing into
@@ -235,6 +235,7 @@ Module Module5
         For J = 1 To 37
             For JR = 1 To 2
                 AREQ(JR) = 0.0#
+                ASMIN(JR) = 0.0#
                 BRANCH = 0.0#
                 CASMN = 1.0#
                 C01 = 0.0#
@@ -376,6 +377,7 @@ Module Module5
                 INL = 2.0# * RADIUS1 + WallThickenss
                 If (PHI(J) < 90.0#) Then
                     ST = ((2.0#) * PHI(J)) / 360.0#
+                    S = ST * Math.PI * INL
                     If (S < STEXT(2)) Then
                         If (AREQ(JR) < AsReq(2)) Then
                             AREQ(JR) = AsReq(2)
@@ -384,6 +386,7 @@ Module Module5
                     End If
                 Else
                     ST = (180.0# - PHI(J)) / 360.0#
+                    S = ST * Math.PI * INL
                     If (S < STEXT(4)) Then
                         If (AREQ(JR) < AsReq(4)) Then
                             AREQ(JR) = AsReq(4)
