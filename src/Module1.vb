@@ -592,9 +592,6 @@ Module Module1
                     SAREA(4) = HAF * 0.1 / 0.5
                     SAREA(5) = HAF * 0.2 / 0.5
                     SAREA(6) = HAF * 0.2 / 0.5
-                    SAREA(4) = 0.1
-                    SAREA(5) = 0.2
-                    SAREA(6) = 0.2
                 End If
 
                 SPK = 0.17
