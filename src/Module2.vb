@@ -320,7 +320,7 @@ Module Module2
             Next N
             If YBO < Y(37) Then GoTo 3
             YLPOUT1 = Y(37)
-            LATP = 37
+            LATN = 37
 3:          If Y(1) < YTP Then GoTo 4
             YLPOUT2 = Y(1)
             LATP = 1
@@ -553,7 +553,7 @@ Module Module2
         ' If the scan stops at joint 2, BANGLE is zero and no bedding is applied.
         For N = 2 To 19
             ANG = A(N)
-            If (RADM1 = END_) = 2.0# * A(N) * 179.9 / Math.PI Then
+            If BedAngle_DL = 2.0# * A(N) * 179.9 / Math.PI Then
                 BANGLE = 2.0# * A(N) - 0.01
                 GoTo 21
             End If
@@ -807,7 +807,7 @@ CW23:   PL = Smm6 * PL / (AL1 * AL2)
             WL = PL
 
             BLL = Math.PI
-            If PM6 < H2 Then BLL = 97.628 + 82.372 * (PM6 - H1) / (H2 - H1)
+            If PM6 < H2 Then BLL = (97.628 + 82.372 * (PM6 - H1) / (H2 - H1)) * Math.PI / 180
 
             If PM6 < H1 Then
                 FI = ASin(XZR / RM2)
