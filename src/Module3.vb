@@ -461,7 +461,7 @@ label120:
                 ' the live loading (LC = 4) skips the PM factor but still has its moment scaled.
                 If SYST <> 4 Or IsLRFD7 Then
                     REAC(I, LC, 1) = PB(I, LC) - F1(I, LC, 1)
-                    If IsLRFD7 And I = 3 Then REAC(I, LC, 1) *= SPDIAM
+                    If IsLRFD7 And I = 3 Then REAC(I, LC, 1) *= 2 * SPRADI
                 Else
                     REAC(I, LC, 1) = (PB(I, LC) - F1(I, LC, 1)) * PM(LC)
                     If I = 3 Then
@@ -490,7 +490,7 @@ label120:
                 If LC = 4 And PipeSpec = Specification.LRFD7thEd Then IsLRFD7 = True
                 If SYST <> 4 Or IsLRFD7 Then
                     REAC(Element, LC, 2) = PD(1, LC) - F2(Element, LC, 36) + K2(Element, 2, 36) * UN(2, LC, 37)
-                    If IsLRFD7 And Element = 3 Then REAC(Element, LC, 2) *= SPDIAM
+                    If IsLRFD7 And Element = 3 Then REAC(Element, LC, 2) *= 2 * SPRADI
                 Else
                     REAC(Element, LC, 2) = (PD(1, LC) - F2(Element, LC, 36) + K2(Element, 2, 36) * UN(2, LC, 37)) * PM(LC)
                     If Element = 3 Then REAC(Element, LC, 2) *= SPDIAM

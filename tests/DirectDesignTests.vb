@@ -131,7 +131,22 @@ Public Class DirectDesignTests
                              Press(Forms.frmInput2b.cmdOk)
                              Assert.EndsWith(" 90", LineOf("BEDDING ANGLE, DEGREES"))
                              Assert.EndsWith(" 270", LineOf("LOAD ANGLE, DEGREES"))
+
+                             ' Under a highway load a radial pipe's live-load moments take its own size, not
+                             ' that of the SIDD pipe run before it.
+                             FillCircular("3")
+                             Forms.frmInput2b.cboLLT.SelectedIndex = Forms.frmInput2b.cboLLT.FindStringExact("HIGHWAY")
+                             Forms.frmLLP1.LoadDefaults()
+                             Forms.frmLLP1.rbtnUserInputDistFactor.Checked = True
+                             Forms.frmLLP1.txtLLDF.Text = "1.15"
+                             Press(Forms.frmInput2b.cmdOk)
+                             Forms.frmInput1a.optRad.Checked = True
+                             Forms.frmInput2a.txtDF_RLS.Text = "3"
+                             Press(Forms.frmInput2b.cmdOk)
+                             Assert.EndsWith("RADIAL LOAD SYSTEM", LineOf("LOAD SYSTEM"))
+                             Assert.DoesNotContain("DESIGN NOT POSSIBLE", Report())
                          Finally
+                             Forms.frmInput2b.cboLLT.Text = "NONE"
                              Forms.frmInput2a.cbDesign.SelectedIndex = CInt(DEFDATA(46))
                          End Try
                      End Sub)
