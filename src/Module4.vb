@@ -318,7 +318,7 @@ Module Module4
                         ' Past angle w the radius for radial stress switches from Radius2 to
                         ' Radius1.
                         If A(K) > w Then RADST = Radius1 + TBI
-                        RADTEN = (DMRT - 0.45 * DPRT * D) / (12.0 * D * RADST * 1.2 * Sqrt(FCPPSI)) * ProcessFactor_RadialTension
+                        RADTEN = (DMRT - 0.45 * DPRT * D) / (12.0 * D * RADST * 1.2 * Sqrt(FCPPSI)) / ProcessFactor_RadialTension / FIIR
                         If RADTEN < 1.0 Then Exit Do
                         K = K + 1
                         If J = 5 Then K = K - 2
@@ -547,6 +547,7 @@ Module Module4
                     SGOV(K) = 8
                     AsReq(K) = 1.0E+26
                     SRATIO(K) = 1.0E+26
+                    GoTo 1082
                 End If
             ElseIf K = 6 Then
                 RATIOD = SRATIO(3)
@@ -554,6 +555,7 @@ Module Module4
                     SGOV(K) = 8
                     AsReq(K) = 1.0E+26
                     SRATIO(K) = 1.0E+26
+                    GoTo 1082
                 End If
             Else
                 RATIOD = SRATIO(1)
@@ -1049,8 +1051,8 @@ Module Module4
                             If IP = 1 Then
                                 S0 = Space(100)
                                 Mid(S0, 6) = PadText(BAR, "3", True) & "*"
-                                Mid(S0, 14) = PadText(D, "F5.2", False)
-                                Mid(S0, 24) = PadText(AsReq(J), "F6.3", False)
+                                Mid(S0, 14) = PadText(conv(unit, 2) * D, "F5.2", False)
+                                Mid(S0, 24) = PadText(conv(unit, 23) * AsReq(J), "F6.3", False)
                                 Mid(S0, 34) = PadText(SRATIO(J), "F6.4", False)
                                 Mid(S0, 44) = " NO"
                                 Mid(S0, 53) = PadText(BAT(CInt(SGOV(J))), "25", True)
