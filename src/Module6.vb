@@ -234,7 +234,7 @@ Module Module6
 70:   Next J
       If GAM5S >= Y(37) Then
          Y1 = Y(37)
-         LATP = 37
+         LATN = 37
       End If
       If Y(1) >= GAM5 Then
          Y0 = Y(1)
@@ -483,7 +483,7 @@ Module Module6
 
       For J = 2 To 19
          AKS = A(J)
-         If (RADM1 = RZERO) = 2.0# * A(J) * 179.9 / PI Then
+         If BedAngle_DL = 2.0# * A(J) * 179.9 / PI Then
             BANGLE = 2.0# * A(J) - 0.01
             GoTo 51260
          End If
@@ -791,8 +791,8 @@ Module Module6
          If J = 2 Or J = 3 Then
             DLPR(J, 2) = DLPR(J, 2) + PB1A * System.Math.Cos(A(J)) * CO(J)
             DLPT(J, 2) = DLPT(J, 2) - PB1A * System.Math.Sin(A(J)) * CO(J)
-            DLPR(J, 1) = DLPR(J, 2) + PB1A * System.Math.Cos(A(J)) * CO(J - 1)
-            DLPT(J, 1) = DLPT(J, 2) - PB1A * System.Math.Sin(A(J)) * CO(J - 1)
+            DLPR(J, 1) = DLPR(J, 1) + PB1A * System.Math.Cos(A(J)) * CO(J - 1)
+            DLPT(J, 1) = DLPT(J, 1) - PB1A * System.Math.Sin(A(J)) * CO(J - 1)
          End If
          If J = 4 Then
             DLPR(J, 1) = DLPR(J, 2) + PB1B * System.Math.Cos(A(J)) * CO(J - 1)
@@ -1010,7 +1010,7 @@ Module Module6
       WL = PL
       '   ESTABLISH LIVE LOAD DISTRIBUTION ANGLE AS A FUNCTION OF Y1(FILL DEPTH)
       BLL = PI
-      If Y1 < H2 Then BLL = 97.628 + 82.372 * (Y1 - H1) / (H2 - H1)
+      If Y1 < H2 Then BLL = (97.628 + 82.372 * (Y1 - H1) / (H2 - H1)) * PI / 180.0#
       If Y1 < H1 Then
          R17 = ASin(XZR / COEFS2)
          BLL = 2.0# * ((0.85196 - R17) * Y1 / H1 + R17)
@@ -1519,10 +1519,6 @@ Module Module6
                WLPT(I, 1) = PA6 * System.Math.Cos(A(I)) * SI(I - 1)
             End If
          End If
-         If LLTOPI = 19 Then
-            WLPT(19, 1) = WLPT(19, 1) + DA * System.Math.Abs(CO(18)) / LDFQ * 2.0# * SPRADI
-            WLPT(19, 2) = WLPT(19, 2) + DA * System.Math.Abs(CO(19)) / LDFQ * 2.0# * SPRADI
-         End If
          If I >= LLTOPI Then
             WLPT(I, 1) = WLPT(I, 1) + DA * System.Math.Sin(A(I)) * System.Math.Abs(CO(I - 1)) / LDFQ * 2.0# * SPRADI
             WLPR(I, 1) = WLPR(I, 1) + DA * System.Math.Abs(System.Math.Cos(A(I))) * System.Math.Abs(CO(I - 1)) / LDFQ * 2.0# * SPRADI
@@ -1918,7 +1914,7 @@ Module Module6
 70:   Next J
       If GAM5S >= Y(37) Then
          Y1 = Y(37)
-         LATP = 37
+         LATN = 37
       End If
       If Y(1) >= GAM5 Then
          Y0 = Y(1)
