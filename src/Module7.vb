@@ -493,7 +493,7 @@ LineNextT5:
                             ' 0, mn = 3600 / 65000 = 0.055, which is raised to the 0.07 floor.
                             If mn < 0.07 Then mn = 0.07
 
-                            FLAY = 0 : DelC1 = 0 : DelC2 = 0
+                            FLAY = 0 : DelC1 = 0 : DelC2 = 0 : C01 = 0
 
                             ' An IType outside 1 to 6 falls through into the type 1 branch. On
                             ' a negative moment, types 1 and 4 switch to WIREO and TBO, type 6
@@ -610,8 +610,8 @@ LineNext1000:
 
                                 DelC1 = DE1 - C1
                                 ' On the rerun C01 is 1, so control goes to LineNext50, which
-                                ' keeps the larger of the two results. C01 stays 1 for the
-                                ' rest of this loop.
+                                ' keeps the larger of the two results. C01 is cleared again
+                                ' at the start of the next point.
                                 If C01 = 1 Then GoTo LineNext50
 
                                 ' FLAY >= 3 reruns with C0 = 1.9 and B2 = (0.5 * FLAY)^(1/3),
