@@ -633,7 +633,7 @@ Partial Public Class ThreeEdgeBearing
         If Z = 0 Then GoTo 680
 
         If R1 > R3 Then A1 = R1 Else A1 = R3
-        T8 = 0.96 * WALLT - ORECOVER
+        T8 = 0.96 * WALLT - IRECOVER
         T2 = 12 * FPRIMEC * (0.85 - 0.05 * ((FPRIMEC - 4000) / 1000))
         errA = 55000 * T2 * PHIF * T8 / (87000 + FY) / FY
         If A1 < errA Then GoTo 640
@@ -748,7 +748,7 @@ Partial Public Class ThreeEdgeBearing
         If DESCRIT = "   YIELD" Then CMP = 1
         If DESCRIT <> "   YIELD" Then GoTo 280
         K1 = FY
-        GoTo 265
+        GoTo 290
 280:
         ' ULTIMATE design with type 3 reinforcement and TYPE3T "D" uses the yield stress instead
         ' of 0.95 * FSU.

@@ -49,6 +49,14 @@ Public Class ThreeEdgeBearingTests
                              Dim shown As List(Of String) = UiThread.Answering(DialogResult.OK, Sub() Assert.Equal("", Calc(f, "txtDLU", "0")))
                              Assert.Equal({"You must enter values for D-loads."}, shown)
 
+                             ' Under YIELD the same holds for the ultimate D-load: its flexure needs about the steel that gave it.
+                             f.cboDesignCriteria.Text = "YIELD"
+                             f.optDLoadCap.Checked = True
+                             Dim y1 As String = Calc(f, "txtInnerReinforcingArea", "0.5")
+                             f.optReqReinforcing.Checked = True
+                             Assert.InRange(Fig(Calc(f, "txtDL01", CStr(Fig(y1, "0.01 INCH CRACK D-LOAD")), "txtDLU", CStr(Fig(y1, flexure))), inside), 0.49, 0.52)
+                             f.cboDesignCriteria.Text = "ULTIMATE"
+
                              ' An arch is checked at its crown too: the crown radius reaches the figures.
                              f.cboPipeShape.Text = "ARCH"
                              Assert.Equal(".75", f.txtCs.Text)
