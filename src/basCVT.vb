@@ -149,8 +149,8 @@ Module basCVT
                 strIn = ""
                 eon = DBNull.Value
             Loop
-            FileClose(fileNum)
 EndOfCards:
+            FileClose(fileNum)
         End Try
     End Sub
 
@@ -202,13 +202,13 @@ EndOfCards:
     End Function
     Function ASec(ByVal Number As Double) As Double
         ' Needs |Number| > 1.
-        ASec = Math.Atan(Number / Math.Sqrt(Number * Number - 1)) + Math.Sign(Number - 1) * (2 * Math.Atan(1))
+        ASec = 2 * Math.Atan(1) - Math.Atan(Math.Sign(Number) / Math.Sqrt(Number * Number - 1))
     End Function
     Function ACsc(ByVal Number As Double) As Double
-        ACsc = Math.Atan(Number / Math.Sqrt(Number * Number - 1)) + (Math.Sign(Number) - 1) * 2 * Math.Atan(1)
+        ACsc = Math.Atan(Math.Sign(Number) / Math.Sqrt(Number * Number - 1))
     End Function
     Function ACtn(ByVal Number As Double) As Double
-        ACtn = Math.Atan(Number) + 2 * Math.Atan(1)
+        ACtn = 2 * Math.Atan(1) - Math.Atan(Number)
     End Function
     Function SinH(ByVal Number As Double) As Double
         SinH = (Math.Exp(Number) - Math.Exp(-Number)) / 2
