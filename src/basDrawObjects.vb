@@ -13,7 +13,9 @@ Module basDrawObjects
         intRadius = CInt(VB6.TwipsToPixelsX(r))
         myGraphic = picBox.CreateGraphics()
         Dim rect As New Rectangle(130 - CInt(X / 2), 130 - CInt(Y / 2), intRadius * 2, intRadius * 2)
-        myGraphic.DrawEllipse(New Pen(Brushes.DarkGray), rect)
+        Using circlePen As New Pen(Brushes.DarkGray)
+            myGraphic.DrawEllipse(circlePen, rect)
+        End Using
         For iCount = 0 To 25
             ' Each pass grows the ring by one pixel and shifts it back by half a pixel, so the 26
             ' rings thicken the band outward. CInt rounds halves to even, so a shift can jump by a
@@ -21,6 +23,7 @@ Module basDrawObjects
             rect = New Rectangle(130 - CInt((X + iCount) / 2), 130 - CInt((Y + iCount) / 2), iCount + intRadius * 2, iCount + intRadius * 2)
             myGraphic.DrawEllipse(Pens.DarkGray, rect)
         Next
+        myGraphic.Dispose()
     End Function
 
     ''' <summary>
@@ -30,7 +33,10 @@ Module basDrawObjects
     Function DrawEllipse(ByRef picBox As PictureBox, ByRef X As Single, ByRef Y As Single, ByRef r As Single, ByRef Aspect As Single) As Boolean
         Dim myGraphic As Graphics = picBox.CreateGraphics
         Dim rect As New Rectangle(X, Y, r * 2, r * 2 * Aspect)
-        myGraphic.DrawEllipse(New Pen(Brushes.DarkGray), rect)
+        Using ellipsePen As New Pen(Brushes.DarkGray)
+            myGraphic.DrawEllipse(ellipsePen, rect)
+        End Using
+        myGraphic.Dispose()
     End Function
 
     ''' <summary>
@@ -43,9 +49,12 @@ Module basDrawObjects
         A = Math.PI * Angle / 180
         Dim myGraphic As Graphics
         myGraphic = picBox.CreateGraphics()
-        myGraphic.DrawLine(New Pen(Brushes.Blue), New Point(FromX, FromY), New Point(ToX, ToY))
-        myGraphic.DrawLine(New Pen(Brushes.Blue), New Point(ToX, ToY), New Point(ToX + 150.0 * Math.Cos(3.665191429188092 + A), ToY + 150.0 * Math.Sin(3.665191429188092 + A)))
-        myGraphic.DrawLine(New Pen(Brushes.Blue), New Point(ToX, ToY), New Point(ToX + 150.0 * Math.Cos(2.6179938779914944 + A), ToY + 150.0 * Math.Sin(2.6179938779914944 + A)))
+        Using arrowPen As New Pen(Brushes.Blue)
+            myGraphic.DrawLine(arrowPen, New Point(FromX, FromY), New Point(ToX, ToY))
+            myGraphic.DrawLine(arrowPen, New Point(ToX, ToY), New Point(ToX + 150.0 * Math.Cos(3.665191429188092 + A), ToY + 150.0 * Math.Sin(3.665191429188092 + A)))
+            myGraphic.DrawLine(arrowPen, New Point(ToX, ToY), New Point(ToX + 150.0 * Math.Cos(2.6179938779914944 + A), ToY + 150.0 * Math.Sin(2.6179938779914944 + A)))
+        End Using
+        myGraphic.Dispose()
 
     End Function
 
@@ -58,12 +67,15 @@ Module basDrawObjects
         Dim myGraphic As Graphics
         myGraphic = picBox.CreateGraphics()
         myGraphic.DrawString(strText, drawFont, Brushes.Red, StartX, StartY)
+        drawFont.Dispose()
+        myGraphic.Dispose()
     End Function
 
     Function DrawLine(ByRef picBox As PictureBox, ByRef FromX As Single, ByRef FromY As Single, ByRef ToX As Single, ByRef ToY As Single, ByRef linColor As Pen) As Boolean
         Dim myGraphic As Graphics
         myGraphic = picBox.CreateGraphics()
         myGraphic.DrawLine(linColor, New Point(CInt(FromX), CInt(FromY)), New Point(CInt(ToX), CInt(ToY)))
+        myGraphic.Dispose()
 
     End Function
 
@@ -116,9 +128,12 @@ Module basDrawObjects
                   New Point(rect.Right + 30, rect.Bottom + 10))
         g.DrawString(strWallT + " " + strWallTUnits, New Font("Arial", 10, FontStyle.Regular), _
                   Brushes.Red, New Point(rect.Right + 33, rect.Bottom + 2))
+        g.Dispose()
         ' The image is assigned only after all drawing, so the picture box never shows a partial
         ' sketch, and it replaces any earlier sketch.
+        Dim oldImage As Image = picBox.Image
         picBox.Image = pipeImage
+        If oldImage IsNot Nothing Then oldImage.Dispose()
 
     End Sub
 
@@ -248,8 +263,11 @@ Module basDrawObjects
                    New Point(rect.Left + rect.Width / 2 + 30, rect.Top - 50))
         g.DrawString(strVOffset + " " + strVOunit, New Font("Arial", 8, FontStyle.Regular), _
                    Brushes.Red, rect.Left + rect.Width / 2 + 25, rect.Top - 25)
+        g.Dispose()
 
+        Dim oldImage As Image = picBox.Image
         picBox.Image = pipeImage
+        If oldImage IsNot Nothing Then oldImage.Dispose()
     End Sub
 
 End Module
