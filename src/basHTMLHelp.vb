@@ -13,7 +13,7 @@ Module basHTMLHelp
     '
     'Data varies depending on CommandType.
     '--------------------------------------
-    Public Declare Function HtmlHelp Lib "hhctrl.ocx" Alias "HtmlHelpA" (ByVal hwnd As Integer, ByRef szFileName As String, ByVal dwCommand As Integer, ByRef dwData As String) As Integer
+    Public Declare Function HtmlHelp Lib "hhctrl.ocx" Alias "HtmlHelpA" (ByVal hwnd As Integer, ByVal szFileName As String, ByVal dwCommand As Integer, ByVal dwData As Integer) As Integer
 
     ''' <summary>
     ''' Closes every HTML Help window this application has open.
