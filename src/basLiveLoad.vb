@@ -416,17 +416,17 @@ Module basLiveLoad
                 PressAxle2T = 2 * AxleLoad * lf_Truck2 / (LengthAxle * SpreadAxle2T)
                 PressAxle3T = 3 * AxleLoad * lf_Truck3 / (LengthAxle * SpreadAxle3T)
                 PressAxle4T = 4 * AxleLoad * lf_Truck4 / (LengthAxle * SpreadAxle4T)
-                If SpreadAxle2T < t_PO Then
+                If SpreadAxle2T > t_PO Then
                     EffLengthAxle2T = t_PO
                 Else
                     EffLengthAxle2T = SpreadAxle2T
                 End If
-                If SpreadAxle3T < t_PO Then
+                If SpreadAxle3T > t_PO Then
                     EffLengthAxle3T = t_PO
                 Else
                     EffLengthAxle3T = SpreadAxle3T
                 End If
-                If SpreadAxle4T < t_PO Then
+                If SpreadAxle4T > t_PO Then
                     EffLengthAxle4T = t_PO
                 Else
                     EffLengthAxle4T = SpreadAxle4T
@@ -692,10 +692,10 @@ Module basLiveLoad
                 LoadDouble = DiamOut * PressDouble
             End If
             AL1Double = LengthWheel * 12
-            AL2Single = WidthWheel
+            AL2Double = WidthWheel * 12
             PLDouble = PL * 2
             '--- Tandem axles
-            DepthInteractionTandem = (6 - TireLength / 12) / DistributionFactor
+            DepthInteractionTandem = (6 - TireLength) / DistributionFactor
             PL = TandemLoad
             WidthEff = WidthWheel + 6
             LengthWheel = TireLength + DistributionFactor * TU
@@ -705,7 +705,7 @@ Module basLiveLoad
             ' instead of both.
             If TU < DepthInteractionTandem Then
                 PressTandemAxle = MultiFactor * PL * lf_Truck(0) * ImpactFactor / (LengthWheel * WidthEff)
-                TandemGap = 6 - TireLength / 12 - DistributionFactor * TU
+                TandemGap = 6 - TireLength - DistributionFactor * TU
             End If
             LoadTandemAxle = LengthWheel * PressTandemAxle
             If LengthWheel > DiamOut Then
@@ -924,7 +924,7 @@ Module basLiveLoad
             ElseIf CriticalLoad = LoadTwoAxle Then
                 PL = AxleLoad * 2
                 AL1 = WidthWheel2
-                AL2 = LengthAxle
+                AL2 = LengthTwoAxle
             ElseIf CriticalLoad = LoadTandem Then
                 PL = TandemLoad * 2
                 AL1 = WidthWheel2
@@ -1281,7 +1281,7 @@ Module basLiveLoad
             ElseIf CriticalLoad = LoadTwoAxle Then
                 PL = AxleLoad * 2
                 AL1 = WidthWheel2
-                AL2 = LengthAxle
+                AL2 = LengthTwoAxleLane
             ElseIf CriticalLoad = LoadTandem Then
                 PL = TandemLoad * 2
                 AL1 = WidthWheel2
@@ -1413,11 +1413,11 @@ Module basLiveLoad
                         End Try
                     End While
                 End Using
-                ' Assumes DepthTable is sorted ascending by depth. Only a ratio strictly
-                ' between two rows is bracketed here. Ratios outside the table are handled
+                ' Assumes DepthTable is sorted ascending by depth. A ratio between two rows,
+                ' or equal to one, is bracketed here. Ratios outside the table are handled
                 ' below.
                 For idx As Integer = 1 To UBound(DepthTable) - 1
-                    If DepthRatio > DepthTable(idx) And DepthRatio < DepthTable(idx + 1) Then
+                    If DepthRatio >= DepthTable(idx) And DepthRatio <= DepthTable(idx + 1) Then
                         DepthLow = DepthTable(idx)
                         DepthHigh = DepthTable(idx + 1)
                         Exit For
@@ -1511,7 +1511,7 @@ Module basLiveLoad
                     End While
                 End Using
                 For idx As Integer = 1 To UBound(DepthTable) - 1
-                    If DepthRatio > DepthTable(idx) And DepthRatio < DepthTable(idx + 1) Then
+                    If DepthRatio >= DepthTable(idx) And DepthRatio <= DepthTable(idx + 1) Then
                         DepthLow = DepthTable(idx)
                         DepthHigh = DepthTable(idx + 1)
                         Exit For
