@@ -30,7 +30,8 @@ Module basUTIL
         Dim k As Short
         Dim L As Short
 
-        k = 1
+        L = 1
+        k = InStr(1, strPath, "\")
         ' The loop ends with L one past the last backslash. For "C:\a\b.dat" the backslashes sit
         ' at 3 and 5, so L ends as 6.
         While k
@@ -42,7 +43,7 @@ Module basUTIL
         If KeepBackSlash Then
             StripFileAndReturnPath = Left(strPath, L - 1)
         Else
-            StripFileAndReturnPath = Left(strPath, L - 2)
+            StripFileAndReturnPath = Left(strPath, Math.Max(L - 2, 0))
         End If
     End Function
 
