@@ -72,8 +72,12 @@ Partial Friend Class frm3EB
 
     Public Function ProcessInput_DESIGN_COEFFICIENTS() As Boolean
         Dim InputOK As Boolean = False
-        ' CDbl and CSng throw on empty or non-numeric text, unlike Val, which returns 0. The
-        ' exception leaves ProcessInput instead of returning False.
+        ' CDbl and CSng throw on empty or non-numeric text, unlike Val, which returns 0. Such
+        ' text is rejected first, so the function returns False.
+        If Not (IsNumeric(Me.txtPhiF.Text) And IsNumeric(Me.txtPhiC.Text) And IsNumeric(Me.txtPhiD.Text) And IsNumeric(Me.txtPhiR.Text) And IsNumeric(Me.txtCs.Text) And IsNumeric(Me.txtCx.Text)) Then
+            MsgBox("Invalid value for a design coefficient.")
+            Return InputOK
+        End If
         ThreeEdgeBearingCalc.PhiFProp = CDbl(Me.txtPhiF.Text)
         ThreeEdgeBearingCalc.PhiCProp = CDbl(Me.txtPhiC.Text)
         ThreeEdgeBearingCalc.PhiDProp = CDbl(Me.txtPhiD.Text)
@@ -88,10 +92,10 @@ Partial Friend Class frm3EB
 
     Public Function ProcessInput_MATERIAL_PROPERTIES() As Boolean
         Dim InputOK As Boolean = False
-        ' CShort throws on empty or non-numeric text and rounds fractions to the nearest even
-        ' whole number, so "2.5" becomes 2. The rounded value is written back to the combo box
+        ' Val turns empty or non-numeric text into 0, and CShort rounds fractions to the nearest
+        ' even whole number, so "2.5" becomes 2. The rounded value is written back to the combo box
         ' before the 1-to-3 check.
-        ThreeEdgeBearingCalc.ReinforceType = Val(CStr(CShort(Me.cboReinforcingType.Text)))
+        ThreeEdgeBearingCalc.ReinforceType = Val(CStr(CShort(Val(Me.cboReinforcingType.Text))))
         Me.cboReinforcingType.Text = CStr(ThreeEdgeBearingCalc.ReinforceType)
         If Not (ThreeEdgeBearingCalc.ReinforceType = 1 Or ThreeEdgeBearingCalc.ReinforceType = 2 Or ThreeEdgeBearingCalc.ReinforceType = 3) Then
             MsgBox(" You must enter 1, 2, or 3 for the reinforcing type")
@@ -112,6 +116,11 @@ Partial Friend Class frm3EB
                 GoTo 1
         End Select
         ThreeEdgeBearingCalc.ConcreteStrength = Val(Me.txtConcreteStrength.Text) / conv(unit, 13)
+        If Not IsNumeric(Me.txtNoOfReinforcingLayers.Text) Then
+            MsgBox("Invalid value for number of reinforcing layers.")
+            Me.txtNoOfReinforcingLayers.Focus()
+            GoTo 1
+        End If
         ThreeEdgeBearingCalc.NumberOfReinforceLayers = CDbl(Me.txtNoOfReinforcingLayers.Text)
         ThreeEdgeBearingCalc.CircumReinforceSpacing = Val(Me.txtCircumReinforcingSpacing.Text) / conv(unit, 2)
 
