@@ -162,9 +162,9 @@ Friend Class frmDef1
         ' leaves units as it was.
         Select Case unitPref
             Case "Standard"
-                units = 1
+                unit = 1
             Case "Metric"
-                units = 2
+                unit = 2
         End Select
 
         ' Data is retrieved before the forms are loaded, and the unit labels are set last.
