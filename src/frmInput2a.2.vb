@@ -88,10 +88,16 @@ Partial Friend Class frmInput2a
 
     Private Sub btnNext_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNext.Click
         Dim i As Double
-        ' txtHEF is converted to Double implicitly under Option Strict Off, so it must hold a
-        ' number. The factor falls by 0.05 per unit of HEF: 2 gives 1.30 and 4 gives 1.20. Above 6
+        ' txtHEF must hold a number; otherwise the user is told and stays on this page.
+        ' The factor falls by 0.05 per unit of HEF: 2 gives 1.30 and 4 gives 1.20. Above 6
         ' the result would drop below 1.1, so it is held at 1.1.
-        i = 1 + 0.4 * (1 - 0.125 * txtHEF.Text)
+        Dim hef As Double
+        If Not Double.TryParse(txtHEF.Text, hef) Then
+            MessageBox.Show("Invalid HEF value", "PipeCar - Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            txtHEF.Focus()
+            Exit Sub
+        End If
+        i = 1 + 0.4 * (1 - 0.125 * hef)
 
         If i < 1.1 Then
             i = 1.1
@@ -222,8 +228,6 @@ Partial Friend Class frmInput2a
         txtEVm.Text = Trim(aEV_def(2))
 
         ' TAKE CARE IN AVOIDING UNNECESSARY RESCALING
-        Dim frmLLP1 As New frmLLP1
-
         frmLLP1.txtLLDF.Text = ""
         frmLLP1.txtDAL.Text = ""
         frmLLP1.txtIPTF.Text = ""
@@ -231,7 +235,6 @@ Partial Friend Class frmInput2a
         frmLLP1.txtSAL.Text = ""
         frmLLP1.txtTFL.Text = ""
         frmLLP1.txtTFW.Text = ""
-        frmLLP1.Close()
         ' END AVOIDING LATER RESCALING
 
     End Sub
