@@ -72,7 +72,7 @@ Partial Friend Class frmInput2b
                 ' Typed truck numbers are scaled by 20/16 and rounded to a whole Short, for
                 ' example 16 gives 20 and 72 gives 90. The text is at most 3 characters, so the
                 ' largest result, 999 × 1.25, still fits in a Short.
-                txtType.Text = CStr(CShort((((CmbType.Text) * (20 / 16)))))
+                txtType.Text = CStr(CShort((((Val(CmbType.Text)) * (20 / 16)))))
             End If
         End If
 
