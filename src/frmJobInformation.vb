@@ -10,6 +10,10 @@ Public Class frmJobInformation
     ''' Cleared on Leave, so each visit to a field selects its text on only the first click.
     ''' </summary>
     Private hasHighlight As Boolean = False
+    ''' <summary>
+    ''' Set once the fields are filled from jobInfo, and cleared when the dialog is hidden.
+    ''' </summary>
+    Private fieldsLoaded As Boolean = False
 #End Region
 #Region "EVENT"
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
@@ -57,19 +61,26 @@ Public Class frmJobInformation
             btnCancelWizard.Visible = False
         End If
 
-        ' Runs on every activation, so the fields are reloaded from jobInfo each time the dialog
-        ' regains focus.
-        txtProject.Text = jobInfo.Project
-        txtTask.Text = jobInfo.Task
-        txtClient.Text = jobInfo.Client
-        txtJobNumber.Text = jobInfo.JobNumber
-        txtDesigner.Text = jobInfo.Designer
+        ' Runs on the first activation after the dialog is shown, so the fields are reloaded from
+        ' jobInfo each time it is opened.
+        If Not fieldsLoaded Then
+            txtProject.Text = jobInfo.Project
+            txtTask.Text = jobInfo.Task
+            txtClient.Text = jobInfo.Client
+            txtJobNumber.Text = jobInfo.JobNumber
+            txtDesigner.Text = jobInfo.Designer
+            fieldsLoaded = True
+        End If
 
         ' Coming back to this step hides the settings dialog if it is showing.
         If frmProjectSettings.Visible = True Then
             frmProjectSettings.Hide()
         End If
 
+    End Sub
+
+    Private Sub frmJobInformation_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        If Not Visible Then fieldsLoaded = False
     End Sub
 
 
