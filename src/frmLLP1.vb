@@ -131,9 +131,9 @@ Friend Class frmLLP1
         ' txtLLDF follows the change handler.
         If rbtnComputeDistFactor.Checked = 0 Then rbtnUserInputDistFactor.Checked = True
 
-        ' txtIPTF is overwritten on every call whatever cbIPTF shows, so a typed impact factor
-        ' lasts only until the next activation.
-        txtIPTF.Text = hef
+        ' txtIPTF is overwritten on every call unless cbIPTF shows user input, so a typed impact
+        ' factor is kept across activations.
+        If UCase$(cbIPTF.Text) <> "USER INPUT" Then txtIPTF.Text = hef
 
     End Sub
 
@@ -178,14 +178,14 @@ Friend Class frmLLP1
 
 
     ''' <summary>
-    ''' Closing is always cancelled. The form is only hidden, so the instance and its entries
+    ''' Closing by the user is cancelled. The form is only hidden, so the instance and its entries
     ''' persist between uses.
     ''' </summary>
     Private Sub frmLLP1_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim cancel As Boolean = eventArgs.Cancel
         Dim unloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
 
-        cancel = True
+        If unloadMode = System.Windows.Forms.CloseReason.UserClosing Then cancel = True
         eventArgs.Cancel = cancel
     End Sub
 

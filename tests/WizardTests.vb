@@ -455,6 +455,10 @@ Public Class WizardTests
                 Dim factor = Sub()
                                  Forms.frmLLP1.rbtnUserInputDistFactor.Checked = True
                                  Forms.frmLLP1.txtLLDF.Text = "1.5"
+                                 ' The user's impact factor outlasts the dialog's next activation.
+                                 Forms.frmLLP1.cbIPTF.SelectedIndex = 1
+                                 Forms.frmLLP1.txtIPTF.Text = "1.4"
+                                 UiThread.Raise(Forms.frmLLP1, "Activated")
                                  Forms.frmLLP1.cmdClose.PerformClick()
                              End Sub
                 NewProject("Factor", False, 0, "66", "HIGHWAY", Sub() Forms.frmInput2c.SetCageType(1), (GetType(frmLLP1), factor))
@@ -462,6 +466,7 @@ Public Class WizardTests
                 Walk(Forms.frmMain.PipePropertiesToolStripMenuItem, (GetType(frmInput1a), Sub() Forms.frmInput1a.cmdNextPage.PerformClick()))
                 Assert.Equal(invert, DirectDesignTests.LineOf("INVERT- INSIDE REINFORCING"))
                 Assert.Equal(1.5, Card(21)(5))
+                Assert.Equal(1.4, Card(21)(6))
             End Sub)
     End Sub
 End Class
