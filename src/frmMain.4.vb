@@ -36,10 +36,13 @@ Partial Public Class frmMain
 
         ' Exactly 25 lines are read, so LineInput throws on a shorter file. inputdata(25) is never
         ' filled.
-        For i = 0 To 24
-            inputdata(i) = LineInput(inFile)
-        Next
-        FileClose(inFile)
+        Try
+            For i = 0 To 24
+                inputdata(i) = LineInput(inFile)
+            Next
+        Finally
+            FileClose(inFile)
+        End Try
 
         es3DRendering.DisplayMode = Eyeshot.displayType.Rendered
         ' Clearing first makes each call replace the previous model rather than add to it.
@@ -164,6 +167,11 @@ Partial Public Class frmMain
             ' same treatment.
             capMesh.FlipNormal()
 
+            ' Far end cap at z = length, facing the other way
+            Dim farCap As Mesh = capMesh.Clone()
+            farCap.FlipNormal()
+            farCap.Translate(0, 0, length)
+
             ' Extrude inner curve along entire length
             Dim outerMesh As Mesh = outline.CurveList(0).Extrude(0, 0, length, toler, Mesh.natureType.RichSmooth)
 
@@ -179,6 +187,8 @@ Partial Public Class frmMain
 
             ' Combine everything as one mesh
             capMesh.MergeWith(outerMesh, True)
+
+            capMesh.MergeWith(farCap, True)
 
             es3DRendering.Entities.Add(capMesh, 0, Color.FromArgb(120, Color.Gray))
 
