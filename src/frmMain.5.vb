@@ -139,8 +139,12 @@ Partial Public Class frmMain
         ' The method marker is characters 15 to 34 of the first line, trimmed; "3EB" there selects
         ' Three Edge Bearing and anything else is read as Direct Design. An empty file makes
         ' LineInput throw before any design flag changes.
-        Dim strline As String = Trim(Mid(LineInput(fn), 15, 20))
-        FileClose(fn)
+        Dim strline As String = ""
+        Try
+            strline = Trim(Mid(LineInput(fn), 15, 20))
+        Finally
+            FileClose(fn)
+        End Try
 
         If strline = "3EB" Then
             ThreeEdgeBearingCalc.ReadPIPFile(Path)
