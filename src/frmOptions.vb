@@ -26,8 +26,14 @@ Friend Class frmOptions
 	Private Sub cmdSaveExecute_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSaveExecute.Click
 		'Save Input and Execute PIPECAR
 		Dim temp As Object
+		Dim pFileName As String
 		
 		Me.Hide()
+		pFileName = GetDataDir & frmMain.jobInfo.Project & ".pip"
+		If SavePIPFile(pFileName) = 0 Then
+			Me.Close()
+			Exit Sub
+		End If
 		temp = GetDataDir & frmMain.jobInfo.Project
 		gOutputFile = basename(temp) & ".out"
 		
