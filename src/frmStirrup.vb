@@ -32,6 +32,7 @@ Friend Class frmStirrup
 	Dim AV(4) As Double
 	Dim WallTooThin(4) As Boolean
 	Dim SPMAX As Double
+	Dim SPMAXM(4) As Double
 	Dim THRU As Short
     Dim sFV As Double
     Dim curM As Integer
@@ -166,10 +167,11 @@ Friend Class frmStirrup
             Input(1, STIRFLG(M))
             Input(1, CIRCUM(M))
 
-            ' SPMAX keeps the unrounded spacing, which is the upper limit in
+            ' SPMAX keeps the unrounded spacing, kept per section in SPMAXM as the upper limit in
             ' txtSpacing_Validating. It is overwritten on each pass, so it holds the last
             ' section's value.
             SPMAX = SPCNG(M)
+            SPMAXM(M) = SPMAX
             ' Rounds down to the nearest half: 7.8 becomes 7.5, and 7.3 becomes 7.
             SPCNG(M) = Int(SPCNG(M))
             If (SPMAX - SPCNG(M)) >= 0.5 Then SPCNG(M) = SPCNG(M) + 0.5
@@ -190,14 +192,14 @@ Friend Class frmStirrup
             ' When STIRFLG is 1 the count comes from the circumference instead of dist.
             If (STIRFLG(M) = 1.0#) Then
                 If (M = 1) Then
-                    NUMLIN(M) = ((Int(CIRCUM(M) / SPCNG(M)) + 1) / 2)
+                    NUMLIN(M) = Int((Int(CIRCUM(M) / SPCNG(M)) + 1) / 2)
                     If (NUMLIN(M) - Int(NUMLIN(M)) = 0.5) Then
                         NUMLIN(M) = NUMLIN(M) - 0.5
                     End If
                 End If
 
                 If (M = 2) Then
-                    NUMLIN(M) = ((Int(CIRCUM(M) / SPCNG(M)) + 1) / 2)
+                    NUMLIN(M) = -Int(-((Int(CIRCUM(M) / SPCNG(M)) + 1) / 2))
                     If (NUMLIN(M) - Int(NUMLIN(M)) = 0.5) Then
                         NUMLIN(M) = NUMLIN(M) + 0.5
                     End If
@@ -282,10 +284,12 @@ Help: If Cancel = False Then GoTo OK
 
 OK:
         TOS = curM
-        ' Converted back to base units. Only the shown section's AV is recomputed, and the other
-        ' sections keep the AV worked out with the earlier stress.
+        ' Converted back to base units. Every loaded section's AV is recomputed with the new
+        ' stress.
         sFV = (Val(txtFV.Text) / conv(unit, 17))
-        AV(TOS) = DSGNFCTR(TOS) * SPCNG(TOS) / (sFV * 1000)
+        For TOS = START To FINISH
+            AV(TOS) = DSGNFCTR(TOS) * SPCNG(TOS) / (sFV * 1000)
+        Next
         DisplayStirrup(curM)
 Done:
         eventArgs.Cancel = Cancel
@@ -305,7 +309,7 @@ Private Sub txtSpacing_Validating(ByVal eventSender As System.Object, ByVal even
         If unit = 1 Then
 
             ' The upper limit is the unrounded spacing read from the file.
-            minspace = SPMAX
+            minspace = SPMAXM(curM)
             If (Val(txtSpacing.Text) < 1#) Then
                 MsgBox("Minimum spacing value is 1.")
                 Cancel = True
@@ -318,10 +322,10 @@ Private Sub txtSpacing_Validating(ByVal eventSender As System.Object, ByVal even
             GoTo HelpMe
         End If
 
-        minspace = SPMAX * conv(unit, 2)
+        minspace = SPMAXM(curM) * conv(unit, 2)
 
-        If (Val(txtSpacing.Text) < 1#) Then
-            MsgBox("Minimum spacing value is " & (1# * conv(unit, 1)) & ".")
+        If (Val(txtSpacing.Text) < 1# * conv(unit, 2)) Then
+            MsgBox("Minimum spacing value is " & (1# * conv(unit, 2)) & ".")
             Cancel = True
             If Cancel Then GoTo HelpMe
         End If
@@ -340,14 +344,14 @@ HelpMe:
             If ((dist(TOS) / SPCNG(TOS) + 1) = (NUMLIN(TOS) - 1)) Then NUMLIN(TOS) = NUMLIN(TOS) - 1
             If (STIRFLG(TOS) = 1.0#) Then
                 If (TOS = 1) Then
-                    NUMLIN(TOS) = ((Int(CIRCUM(TOS) / SPCNG(TOS)) + 1) / 2)
+                    NUMLIN(TOS) = Int((Int(CIRCUM(TOS) / SPCNG(TOS)) + 1) / 2)
                     If (NUMLIN(TOS) - Int(NUMLIN(TOS)) = 0.5) Then
                         NUMLIN(TOS) = NUMLIN(TOS) - 0.5
                     End If
                 End If
 
                 If (TOS = 2) Then
-                    NUMLIN(TOS) = ((Int(CIRCUM(TOS) / SPCNG(TOS)) + 1) / 2)
+                    NUMLIN(TOS) = -Int(-((Int(CIRCUM(TOS) / SPCNG(TOS)) + 1) / 2))
                     If (NUMLIN(TOS) - Int(NUMLIN(TOS)) = 0.5) Then
                         NUMLIN(TOS) = NUMLIN(TOS) + 0.5
                     End If
