@@ -2,8 +2,9 @@ Public Class frmUserOptions
 
    Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
       FolderBrowserDialog1.ShowNewFolderButton = True
-      FolderBrowserDialog1.ShowDialog()
-      txtDefaultSaveFolder.Text = FolderBrowserDialog1.SelectedPath
+      If FolderBrowserDialog1.ShowDialog() = DialogResult.OK Then
+         txtDefaultSaveFolder.Text = FolderBrowserDialog1.SelectedPath
+      End If
    End Sub
    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
       Me.Close()
@@ -11,7 +12,7 @@ Public Class frmUserOptions
 
    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
-      ' The text box is hidden and filled from this setting on activation, so the value normally
+      ' The text box is hidden and filled from this setting when the dialog is shown, so the value normally
       ' round-trips unchanged.
       My.Settings.FileLocation = txtDefaultSaveFolder.Text
 
@@ -55,10 +56,11 @@ Public Class frmUserOptions
    End Sub
 
    ''' <summary>
-   ''' Activated fires every time the dialog regains focus, so the controls are reloaded from saved
-   ''' settings each time, not only on first show.
+   ''' The controls are reloaded from saved settings each time the dialog becomes visible, not only
+   ''' on first show, but not when it merely regains focus.
    ''' </summary>
-   Private Sub frmUserOptions_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+   Private Sub frmUserOptions_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+      If Not Me.Visible Then Return
       txtDefaultSaveFolder.Text = My.Settings.FileLocation
 
       If My.Settings.DefaultUnits = "Standard" Then
