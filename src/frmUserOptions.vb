@@ -59,7 +59,7 @@ Public Class frmUserOptions
    ''' The controls are reloaded from saved settings each time the dialog becomes visible, not only
    ''' on first show, but not when it merely regains focus.
    ''' </summary>
-   Private Sub frmUserOptions_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+   Private Sub frmUserOptions_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
       If Not Me.Visible Then Return
       txtDefaultSaveFolder.Text = My.Settings.FileLocation
 
