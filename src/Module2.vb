@@ -148,7 +148,7 @@ Module Module2
     Public Sub LOADS1()
         'This subroutine calculates the joint pressures from the dead, soil and fluid loads
 
-        Dim SPAN As Double, RY As Double, YLPOUT1 As Double, YLPOUT2 As Double, END_ As Double
+        Dim SPAN As Double, RY As Double, YLPOUT1 As Double, YLPOUT2 As Double
         Dim DRAD As Double, PHI As Double, DLA As Double, DIST1 As Double, DIST2 As Double, DLTI As Double
         Dim HLL As Double, HLLD As Double, HLDM As Double, XLM As Double
         Dim SIDEH As Double, DSUM As Double, DLT As Double, XY As Double

@@ -71,7 +71,6 @@ Module Module6
       Dim AKS As Double
       Dim XX3 As Double
       Dim XX4 As Double
-      Dim RZERO As Double
       Dim DLFAC(37) As Double
       Dim SLFAC(37) As Double
       Dim FLFAC(37) As Double

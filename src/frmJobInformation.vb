@@ -30,7 +30,6 @@ Public Class frmJobInformation
     ''' settings step.
     ''' </summary>
     Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
-        Dim rtfView As TextBox = frmMain.rtfView
         SetJobInfo()
         frmProjectSettings.grpProjectType.Enabled = True
         frmProjectSettings.cmbAgency.SelectedIndex = 0
@@ -39,7 +38,6 @@ Public Class frmJobInformation
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        Dim rtfView As TextBox = frmMain.rtfView
         SetJobInfo()
         frmMain.DisplayReport()
         Me.Hide()
