@@ -310,7 +310,8 @@ Partial Friend Class frmInput2a
 
         Dim tmpPIPFile As String
         tmpPIPFile = GetDataDir() & "\tmp.pip"
-        ' If the save fails, this form closes and no report is shown.
+        ' If the save fails, FormClosing cancels this user close, so the page stays open and no
+        ' report is shown.
         If Not SavePIPFile(tmpPIPFile) Then
             Me.Close()
             Exit Sub
