@@ -18,7 +18,7 @@ Module Module4
         Dim ASF(6), CRKOI(6), RATIOI(6), CRKI(6) As Double
         Dim LB(9) As String, JLB(2) As String, DLB(2) As String
         Dim BAR As String, BAR2 As String
-        Dim BAT(8) As String, [TYPE] As String
+        Dim BAT(10) As String, [TYPE] As String
         Dim NSASI As Integer, NSASO As Integer, II As Integer, N As Integer
         Dim CRKU1 As Double, AECC As Double, AREAF As Double, ARADIT As Double
         Dim S0 As String
@@ -36,16 +36,16 @@ Module Module4
             LB(I) = GetToken("INVE,RT  ,  ,SPRI,NGLI,NE,CROW,N   ,  ", I, ",").ToString.PadRight(4)
         Next I
         If unit = 1 Then
-            ' BAT is indexed by the SGOV code 1–8, so the position of each label defines what that
+            ' BAT is indexed by the SGOV code 1–10, so the position of each label defines what that
             ' SGOV value prints as.
-            For I As Short = 1 To 8
+            For I As Short = 1 To 10
                 BAT(I) = GetToken("         FLEXURE        ,   MINIMUM REINFORCING   ,     0.01 INCH CRACK    ,   RAD. TEN. + FLEXURE   " & _
-                         ",RAD. TEN. + 0.01 IN. CR.,DIAG. TEN. - NO STIRRUPS ,DIAG. TEN. WITH STIRRUPS,MAX CONCRETE COMPRESSION ", I, ",").ToString.PadRight(25)
+                         ",RAD. TEN. + 0.01 IN. CR.,DIAG. TEN. - NO STIRRUPS ,DIAG. TEN. WITH STIRRUPS,MAX CONCRETE COMPRESSION ,      PRESSURE HEAD      ,RAD. TEN. + PRESSURE HEAD", I, ",").ToString.PadRight(25)
             Next
         Else
-            For I As Short = 1 To 8
+            For I As Short = 1 To 10
                 BAT(I) = GetToken("         FLEXURE        ,   MINIMUM REINFORCING   ,      0.254 mm CRACK    ,   RAD. TEN. + FLEXURE   " & _
-                         ",RAD. TEN. + 0.01 IN. CR.,DIAG. TEN. - NO STIRRUPS ,DIAG. TEN. WITH STIRRUPS,MAX CONCRETE COMPRESSION ", I, ",").ToString.PadRight(25)
+                         ",RAD. TEN. + 0.01 IN. CR.,DIAG. TEN. - NO STIRRUPS ,DIAG. TEN. WITH STIRRUPS,MAX CONCRETE COMPRESSION ,      PRESSURE HEAD      ,RAD. TEN. + PRESSURE HEAD", I, ",").ToString.PadRight(25)
             Next
         End If
         NSASI = 0 : NSASO = 0 : II = 0

@@ -788,7 +788,7 @@ Module basFTPrint
                 PrintLine(III, Space(40) & "   (IN.)    SPACING(IN.) (SQ.IN./FT)")
                 PrintLine(III, Space(40) & "-------------------------------------")
                 Print(III, Space(7) & "REINFORCING" & Space(24))
-                PrintLine(III, PadText(DES_STR(1), "F6.3", False) & Space(6) & PadText(WIREE, "F6.3", False) & Space(6) & PadText(REQ_SGL, "F6.3", False))
+                PrintLine(III, PadText(DES_STR(3), "F6.3", False) & Space(6) & PadText(WIREE, "F6.3", False) & Space(6) & PadText(REQ_SGL, "F6.3", False))
             Else
                 PrintLine(III)
                 PrintLine(III, Space(40) & "    d *       MAXIMUM    REINFORCING")
@@ -796,7 +796,7 @@ Module basFTPrint
                 PrintLine(III, Space(40) & "   (mm)      SPACING(mm)    (mm²/m)")
                 PrintLine(III, Space(40) & "-------------------------------------")
                 Print(III, Space(7) & "REINFORCING" & Space(24))
-                PrintLine(III, PadText(DES_STR(1) * conv(unit, 2), "F6.3", False) & Space(6) & PadText(WIREE * conv(unit, 2), "F6.3", False) & Space(6) & PadText(REQ_SGL * conv(unit, 21), "F6.3", False))
+                PrintLine(III, PadText(DES_STR(3) * conv(unit, 2), "F6.3", False) & Space(6) & PadText(WIREE * conv(unit, 2), "F6.3", False) & Space(6) & PadText(REQ_SGL * conv(unit, 21), "F6.3", False))
             End If
         End If
         If IPRINT = 0 Then
@@ -807,7 +807,7 @@ Module basFTPrint
                 ELSTEXT = ELSTEXT & Space(40) & "   (IN.)    SPACING(IN.) (SQ.IN./FT)" & vbCrLf
                 ELSTEXT = ELSTEXT & Space(40) & "-------------------------------------" & vbCrLf
                 ELSTEXT = ELSTEXT & Space(7) & "REINFORCING" & Space(24)
-                ELSTEXT = ELSTEXT & PadText(DES_STR(1), "F6.3", False) & Space(6) & PadText(WIREE, "F6.3", False) & Space(6) & PadText(REQ_SGL, "F6.3", False)
+                ELSTEXT = ELSTEXT & PadText(DES_STR(3), "F6.3", False) & Space(6) & PadText(WIREE, "F6.3", False) & Space(6) & PadText(REQ_SGL, "F6.3", False)
             Else
                 ELSTEXT = ""
                 ELSTEXT = ELSTEXT & Space(40) & "    d *       MAXIMUM    REINFORCING" & vbCrLf
@@ -815,7 +815,7 @@ Module basFTPrint
                 ELSTEXT = ELSTEXT & Space(40) & "   (mm)      SPACING(mm)   (mm²/m)" & vbCrLf
                 ELSTEXT = ELSTEXT & Space(40) & "-------------------------------------" & vbCrLf
                 ELSTEXT = ELSTEXT & Space(7) & "REINFORCING" & Space(24)
-                ELSTEXT = ELSTEXT & PadText(DES_STR(1) * conv(unit, 2), "F6.3", False) & Space(6) & PadText(WIREE * conv(unit, 2), "F6.3", False) & Space(6) & PadText(REQ_SGL * conv(unit, 21), "F6.3", False)
+                ELSTEXT = ELSTEXT & PadText(DES_STR(3) * conv(unit, 2), "F6.3", False) & Space(6) & PadText(WIREE * conv(unit, 2), "F6.3", False) & Space(6) & PadText(REQ_SGL * conv(unit, 21), "F6.3", False)
             End If
         End If
         WARNED = 0

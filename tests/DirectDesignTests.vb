@@ -266,4 +266,39 @@ Public Class DirectDesignTests
                          Assert.Contains("STIRRUP REINFORCING IS REQUIRED", Report())
                      End Sub)
     End Sub
+
+    ''' <summary>
+    ''' The detailed table names what governs each area, a pressure head among them (Module4); the
+    ''' single elliptical cage lists the d of the location whose area it takes (basFTPrint).
+    ''' </summary>
+    <Fact>
+    Public Sub TheReportNamesWhatGovernsTheAreaItLists()
+        UiThread.StartBehindCheck()
+        UiThread.Run(Sub()
+                         Dim saved As String = Settings.DefaultReport
+                         Try
+                             Settings.DefaultReport = "Total Loads"
+                             ' The material boxes as a new project fills them.
+                             RetrieveDefaultData() : LoadDefaults()
+                             FillCircular("10")
+                             Forms.frmInput2b.txtPH.Text = "100"
+                             Press(Forms.frmInput2b.cmdOk)
+                             Assert.Matches("ASI +[0-9.]+ .* PRESSURE HEAD", Report())
+                             Forms.frmInput2b.txtPH.Text = "0"
+
+                             ' Under 25 ft the diagonal-tension area (ASI*) is the largest.
+                             FillElliptical()
+                             Forms.frmInput2a.txtDF_RLS.Text = "25"
+                             Forms.frmInput2c.SetCageType(3)
+                             Forms.frmInput2c.txtAngle.Text = "0"
+                             Press(Forms.frmInput2c.cmdOK)
+                             Dim listed = Text.RegularExpressions.Regex.Match(Report(), "REINFORCING +([0-9.]+) +[0-9.]+ +([0-9.]+)")
+                             Dim row = Text.RegularExpressions.Regex.Match(Report(), "AS[IOC]\*? +([0-9.]+) +" & listed.Groups(2).Value & " ")
+                             Assert.InRange(Val(listed.Groups(1).Value), Val(row.Groups(1).Value) - 0.006, Val(row.Groups(1).Value) + 0.006)
+                         Finally
+                             Forms.frmInput2b.txtPH.Text = "0"
+                             Settings.DefaultReport = saved
+                         End Try
+                     End Sub)
+    End Sub
 End Class
