@@ -29,10 +29,7 @@ Module basMain
     ''' </summary>
     Public Const kLinesPerPage As Integer = 61 '6 By 8
 
-    Sub PrintManagerCommon()
-        Dim pr As Printer
-        pr = New Printer
-
+    Sub PrintManagerCommon(ByVal pr As Printer)
         With pr
             .FontName = "Lucida Console"
             .FontSize = 11.0!
@@ -44,7 +41,7 @@ Module basMain
     Public Sub Print_Output(ByRef outfile As String) 'do as many columns as user needs
         Dim nPageNum As Short
         Dim sTitle As String
-        Dim astrFile() As String 'array of file's lines
+        Dim astrFile(-1) As String 'array of file's lines
         Dim i As Integer
         Dim nLines As Integer
         Dim nPrinterLine As Integer
@@ -55,7 +52,7 @@ Module basMain
         pr = New Printer
         sTitle = Space(8) & GetTitleForOutput(outfile)
 
-        PrintManagerCommon()
+        PrintManagerCommon(pr)
 
         'store input file into an array
         nFNum = CShort(FreeFile())
@@ -104,6 +101,7 @@ Module basMain
 NoNewPage:
                 ' Steps past the marker so it is never printed.
                 i = i + 1
+                If i > nLastLine Then Exit For
             End If
 NoBreaks:
             pr.Print(astrFile(i))

@@ -108,12 +108,12 @@ Friend Class frmPrint
     Sub Print_Output_3EB(ByRef outfile As String)
         Dim i As Integer
         Dim hi, thou As String
-        Dim outbuffer() As String
+        Dim outbuffer(-1) As String
         Dim x As Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6.Printer
         x = New Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6.Printer
         Dim Line_Count As Integer
 
-        PrintManagerCommon()
+        PrintManagerCommon(x)
         Dim OutUnit As Short
         OutUnit = FreeFile()
         FileOpen(OutUnit, outfile, OpenMode.Input, OpenAccess.Default, OpenShare.Default, -1)
@@ -143,6 +143,7 @@ Friend Class frmPrint
                     ' Stepping the loop variable skips the form-feed line itself, so the next line
                     ' is printed in its place.
                     i = i + 1
+                    If i > UBound(outbuffer) Then Exit For
                 End If
                 .Print(outbuffer(i))
                 Line_Count = Line_Count + 1
@@ -258,7 +259,7 @@ Friend Class frmPrint
 
             ' The picture height is one space's height per line. If that is smaller than the view,
             ' the picture keeps the view's height.
-            t_maxHeight = the_Size.Height * (UBound(strBuffer) + 1)
+            t_maxHeight = VB6.PixelsToTwipsY(the_Size.Height * (UBound(strBuffer) + 1))
             If t_maxHeight >= VB6.PixelsToTwipsY(Stat_Win.Height) Then
                 Print_Win.Height = VB6.TwipsToPixelsY(t_maxHeight)
             Else
@@ -267,7 +268,7 @@ Friend Class frmPrint
 
             ' The width assumes every character is as wide as a space, which only holds for a
             ' fixed-pitch font.
-            t_maxWidth = the_Size.Width * (maxLen + 1)
+            t_maxWidth = VB6.PixelsToTwipsX(the_Size.Width * (maxLen + 1))
             If t_maxWidth >= VB6.PixelsToTwipsX(Stat_Win.Width) Then
                 Print_Win.Width = VB6.TwipsToPixelsX(t_maxWidth)
             Else
@@ -298,6 +299,7 @@ Friend Class frmPrint
                 ' The form-feed line is skipped, so First points to the line after it.
                 a_Bit = a_Bit + 1
                 mPages(Page_Count).First = a_Bit
+                If a_Bit > UBound(strBuffer) Then Exit For
             End If
             mPages(Page_Count).Last = a_Bit
             Line_Count = Line_Count + 1
@@ -362,7 +364,7 @@ Friend Class frmPrint
             the_Size = .MeasureString(" ", fnt)
 
             Dim t_maxHeight As Single, t_maxWidth As Single
-            t_maxHeight = the_Size.Height * (UBound(strBuffer) + 1)
+            t_maxHeight = VB6.PixelsToTwipsY(the_Size.Height * (UBound(strBuffer) + 1))
 
             If t_maxHeight >= VB6.PixelsToTwipsY(Stat_Win.Height) Then
                 Print_Win.Height = VB6.TwipsToPixelsY(t_maxHeight)
@@ -407,6 +409,7 @@ Friend Class frmPrint
                 ' after it.
                 t = t + 1
                 mPages(Page_Count).First = t
+                If t > i_Total Then Exit For
             End If
             mPages(Page_Count).Last = t
             Line_Count = Line_Count + 1
@@ -458,18 +461,14 @@ Friend Class frmPrint
             If mPages(mCurPage).Header <> "" Then
                 e.Graphics.DrawString(mPages(mCurPage).Header, fnt, Brushes.Black, 0, 0)
                 Dim the_Size As New SizeF
-                the_Size = e.Graphics.MeasureString(mPages(mCurPage).Header, fnt, fnt.Size)
-                For t_Bit As Integer = 0 To strBuffer.Length - 1
-                    yAxis += the_Size.Height
-                    e.Graphics.DrawString(strBuffer(t_Bit), fnt, Brushes.Black, 0, yAxis)
-                Next t_Bit
+                the_Size = e.Graphics.MeasureString(mPages(mCurPage).Header, fnt)
+                yAxis += the_Size.Height
+                e.Graphics.DrawString(strBuffer(t), fnt, Brushes.Black, 0, yAxis)
             Else
-                For t_Bit As Integer = 0 To strBuffer.Length - 1
-                    Dim the_Size As New SizeF
-                    the_Size = e.Graphics.MeasureString(mPages(mCurPage).Header, fnt, fnt.Size)
-                    yAxis += the_Size.Height
-                    e.Graphics.DrawString(strBuffer(t_Bit), fnt, Brushes.Black, 0, yAxis)
-                Next t_Bit
+                Dim the_Size As New SizeF
+                the_Size = e.Graphics.MeasureString(" ", fnt)
+                yAxis += the_Size.Height
+                e.Graphics.DrawString(strBuffer(t), fnt, Brushes.Black, 0, yAxis)
             End If
         Next
 

@@ -58,12 +58,13 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
             Using doc As New PrintDocument(), f As New Font(FontName, FontSize)
                 AddHandler doc.PrintPage,
                     Sub(sender As Object, e As PrintPageEventArgs)
-                        ' Drawn in points (a hundredth of an inch is 0.72 pt): libgdiplus puts printed
-                        ' text at one point per display unit, 1.39 times too far out.
+                        ' Drawn in points from the top left, where a VB6 Printer's CurrentX and CurrentY
+                        ' start: libgdiplus puts printed text at one point per display unit, 1.39 times
+                        ' too far out.
                         e.Graphics.PageUnit = GraphicsUnit.Point
-                        Dim y As Single = e.MarginBounds.Top * 0.72F
+                        Dim y As Single = 0
                         For Each line As String In m_Pages(page)
-                            e.Graphics.DrawString(line, f, Brushes.Black, e.MarginBounds.Left * 0.72F, y)
+                            e.Graphics.DrawString(line, f, Brushes.Black, 0, y)
                             y += f.GetHeight(e.Graphics)
                         Next
                         page += 1

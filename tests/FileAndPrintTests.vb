@@ -46,9 +46,9 @@ Public Class FileAndPrintTests
 
     ''' <summary>
     ''' Runs print on the UI thread and reads back the PDF the CUPS PDF queue makes of it: the text
-    ''' of each page, and the pages that hold an image (the translucent watermark becomes one).
+    ''' of each page, the pages that hold an image (the translucent watermark becomes one) and the fonts.
     ''' </summary>
-    Private Shared Function Printed(ByVal print As Action) As (Pages As String(), ImagePages As Integer())
+    Private Shared Function Printed(ByVal print As Action) As (Pages As String(), ImagePages As Integer(), Fonts As String)
         Dim before = If(Directory.Exists(PdfFolder), Directory.GetFiles(PdfFolder), {})
         UiThread.Run(print)
         For tries As Integer = 1 To 100
@@ -57,8 +57,9 @@ Public Class FileAndPrintTests
             Dim text = If(pdf Is Nothing, Nothing, Tool("pdftotext", "-layout """ & pdf & """ -"))
             If text IsNot Nothing Then
                 Dim images = Tool("pdfimages", "-list """ & pdf & """").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Skip(2)
+                Dim fonts = Tool("pdffonts", """" & pdf & """")
                 File.Delete(pdf)
-                Return (text.Split(ChrW(12)).Where(Function(pg) pg.Trim() <> "").ToArray(), images.Select(Function(l) CInt(l.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)(0))).Distinct().ToArray())
+                Return (text.Split(ChrW(12)).Where(Function(pg) pg.Trim() <> "").ToArray(), images.Select(Function(l) CInt(l.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)(0))).Distinct().ToArray(), fonts)
             End If
         Next
         Throw New TimeoutException("No PDF came from the CUPS PDF queue.")
@@ -162,6 +163,37 @@ Public Class FileAndPrintTests
             Assert.Matches("^RENLEDEX PIPE - .* - Page " & n & "$", pages(n - 1)(0))
         Next
         Assert.Equal({"L1", "L58", "L59", "L70", "M1", "M2"}, {pages(0)(1), pages(0).Last(), pages(1)(1), pages(1).Last(), pages(2)(1), pages(2).Last()})
+        ' In the fixed-width font that PrintManagerCommon sets (where the machine lacks it, the one it
+        ' stands in with).
+        Using f As New Drawing.Font("Lucida Console", 11)
+            Assert.Matches("\+" & f.Name.Replace(" ", "") & " ", pdf.Fonts)
+        End Using
+
+        ' Printing the page shown prints its title and its own lines, each once.
+        Dim current = Printed(Sub()
+                                  Using viewer As New frmPrint With {.FileToPrint = outFile}
+                                      viewer.DoPrint(False)
+                                      UiThread.Raise(viewer.cmdNext)
+                                      GetType(frmPrint).GetMethod("PrintCurrentPage", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(viewer, Nothing)
+                                  End Using
+                              End Sub)
+        Dim shown = Body(current.Pages.Single())
+        Assert.Matches(" - Page 2$", shown(0))
+        Assert.Equal(Enumerable.Range(59, 12).Select(Function(n) "L" & n), shown.Skip(1))
+
+        ' An empty file, and a page mark on the last line, print what there is, here and in the
+        ' three-edge-bearing layout.
+        For Each c In {(New String() {}, False), ({"L1", "1"}, False), (New String() {}, True), ({"L1", ChrW(12)}, True)}
+            File.WriteAllLines(outFile, c.Item1)
+            Dim lines = Printed(Sub()
+                                    Using viewer As New frmPrint With {.FileToPrint = outFile}
+                                        viewer.DoPrint(c.Item2)
+                                        UiThread.Raise(viewer.cmdLast)
+                                        UiThread.Raise(viewer.cmdPrint)
+                                    End Using
+                                End Sub).Pages.SelectMany(AddressOf Body)
+            Assert.Equal(c.Item1.Take(1), lines.Where(Function(l) Not l.StartsWith("RENLEDEX")))
+        Next
     End Sub
 
     <Fact>

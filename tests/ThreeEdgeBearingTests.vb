@@ -124,11 +124,12 @@ Public Class ThreeEdgeBearingTests
                              Assert.Equal(report, Calc(g))
                          End Using
 
-                         ' frmPrint pages a three-edge-bearing output file.
+                         ' frmPrint pages a three-edge-bearing output file on a picture as tall as its lines.
                          Dim out As String = Path.Combine(UiThread.Home, "3eb.out")
                          IO.File.WriteAllText(out, report & report & report)
                          Using p As New frmPrint With {.FileToPrint = out}
                              p.DoPrint(True)
+                             Assert.InRange(p.Print_Win.Height, IO.File.ReadAllLines(out).Length * 10, Integer.MaxValue)
                          End Using
                      End Sub)
     End Sub
